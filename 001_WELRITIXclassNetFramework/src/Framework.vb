@@ -14,7 +14,7 @@ Public Class Framework
         ' there, so running this again logs 2005 to 2007.
         Try
             ' myriadpro-regular-webfont.ttf
-            IO.File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\WELRITIX_DSCatalog\Install\myriadpro-regular-webfont.ttf", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Windows), "Fonts", "myriadpro-regular-webfont.ttf"))
+            IO.File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\WELRITIX_DSCatalog\Install\myriadpro-regular-webfont.ttf", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Windows), "Fonts", "myriadpro-regular-webfont.ttf"))
         Catch ex As Exception
             ' Semicolons become commas because log fields are separated by "; ".
             Log.setLog(Log.Tipo.ERRO, "WELRITIX.classNetFramework", "Instalar_Fonts", 2005, "IO.File.Copy", "myriadpro-regular-webfont.ttf", ex.Message.Replace(";", ","))
@@ -22,14 +22,14 @@ Public Class Framework
 
         Try
             'MyriadPro-Bold.otf
-            IO.File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\WELRITIX_DSCatalog\Install\MyriadPro-Bold.otf", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Windows), "Fonts", "MyriadPro-Bold.otf"))
+            IO.File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\WELRITIX_DSCatalog\Install\MyriadPro-Bold.otf", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Windows), "Fonts", "MyriadPro-Bold.otf"))
         Catch ex As Exception
             Log.setLog(Log.Tipo.ERRO, "WELRITIX.classNetFramework", "Instalar_Fonts", 2006, "IO.File.Copy", "MyriadPro-Bold.otf", ex.Message.Replace(";", ","))
         End Try
 
         Try
             ' MyriadPro-Semibold.otf
-            IO.File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) + "\WELRITIX_DSCatalog\Install\MyriadPro-Semibold.otf", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Windows), "Fonts", "MyriadPro-Semibold.otf"))
+            IO.File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\WELRITIX_DSCatalog\Install\MyriadPro-Semibold.otf", System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Windows), "Fonts", "MyriadPro-Semibold.otf"))
         Catch ex As Exception
             Log.setLog(Log.Tipo.ERRO, "WELRITIX.classNetFramework", "Instalar_Fonts", 2007, "IO.File.Copy", "MyriadPro-Semibold.otf", ex.Message.Replace(";", ","))
         End Try

@@ -8,7 +8,23 @@ Public Class Log
         AVISO
         ERRO
         ERRO_FATAL
+        INF
+        ERR
+        nErro
+        E
+        Exception
     End Enum
+
+    ''' <summary>
+    ''' Creates the Log folder that setLog writes into.
+    ''' </summary>
+    Public Shared Sub CheckLog()
+        Try
+            Directory.CreateDirectory(Caminho)
+        Catch ex As Exception
+
+        End Try
+    End Sub
 
     Public Shared Sub setLog(ByVal tipo As Tipo, ByVal Soft As String, ByVal Classe As String, ByVal Codigo As Long, ByVal Procedimento As String, ByVal Descricao As String, ByVal exMsg As String)
         ' Every failure is swallowed so logging can never break the caller.
