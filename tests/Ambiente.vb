@@ -1,8 +1,9 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' What the tests share: the program's folder (the tests' own), ApplicationData\WELRITIX_DSCatalog
-''' and fresh copies of both databases, made from the shipped scripts by the build.
+''' What the tests share: the program's folder (the tests' own), ApplicationData\WELRITIX_DSCatalog,
+''' fresh copies of both databases made from the shipped scripts by the build, and ways to drive
+''' the screens.
 ''' </summary>
 Public Module Ambiente
 
@@ -28,6 +29,38 @@ Public Module Ambiente
 
     Public Function Coluna(dt As DataTable, Nome As String) As String()
         Return (From r As DataRow In dt.Rows Select Texto = r(Nome).ToString).ToArray
+    End Function
+
+    Public Function Coluna(dgv As DataGridView, Nome As String) As String()
+        Return (From r As DataGridViewRow In dgv.Rows Where Not r.IsNewRow Select Texto = r.Cells(Nome).Value.ToString).ToArray
+    End Function
+
+    ''' <summary>
+    ''' Runs Acao while a timer answers each message box it opens with Resposta; returns their texts.
+    ''' </summary>
+    Public Function Respondendo(Resposta As DialogResult, Acao As Action) As List(Of String)
+        Dim Textos As New List(Of String)
+        Using Relogio As New Timer With {.Interval = 100}
+            AddHandler Relogio.Tick, Sub()
+                                         For Each Caixa As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToArray
+                                             Textos.Add(Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Caixa))
+                                             Caixa.DialogResult = Resposta
+                                         Next
+                                     End Sub
+            Relogio.Start()
+            Acao()
+        End Using
+        Return Textos
+    End Function
+
+    ''' <summary>
+    ''' The control on a form of its own, shown, so that bindings fill it as on screen.
+    ''' </summary>
+    Public Function NaTela(Of T As Control)(Controle As T) As T
+        Dim Tela As New Form
+        Tela.Controls.Add(Controle)
+        Tela.Show()
+        Return Controle
     End Function
 
 End Module

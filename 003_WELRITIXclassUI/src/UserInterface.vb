@@ -752,7 +752,7 @@ Public Class UserInterface
 
             Try
                 Dim Up As New classIntegration.SINC.Up
-                Return Up.setCompany(IdCompany, Pais, Estado, Cidade, Ramo, Email, Usuario, Email, Telefone, Fax)
+                Return Up.setCompany(IdCompany, Pais, Estado, Cidade, Ramo, Empresa, Usuario, Email, Telefone, Fax)
             Catch ex As Exception
                 Log.setLog(Log.Tipo.ERRO, "UserInterface", "DSCatalog_Cadastro", 1036, "setCompany", "setCompany", ex.Message.Replace(";", ","))
                 Return False
