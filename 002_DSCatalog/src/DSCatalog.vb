@@ -459,7 +459,7 @@ Public Class DSCatalog
             btnCultureENUS.FlatAppearance.BorderSize = 0
             btnCultureESES.FlatAppearance.BorderSize = 0
 
-            WELRITIX.classUI.Language.set_REG("WELRITIX_CultureUI", "pt-BR")
+            WELRITIX.classUI.Language.REG("WELRITIX_CultureUI") = "pt-BR"
 
             If MsgBox("Deseja reiniciar o aplicativo agora?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Application.Restart()
@@ -481,7 +481,7 @@ Public Class DSCatalog
             btnCultureENUS.FlatAppearance.BorderSize = 1
             btnCultureESES.FlatAppearance.BorderSize = 0
 
-            WELRITIX.classUI.Language.set_REG("WELRITIX_CultureUI", "en-US")
+            WELRITIX.classUI.Language.REG("WELRITIX_CultureUI") = "en-US"
 
             If MsgBox("Do you want to restart the application now?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Application.Restart()
@@ -503,7 +503,7 @@ Public Class DSCatalog
             btnCultureENUS.FlatAppearance.BorderSize = 0
             btnCultureESES.FlatAppearance.BorderSize = 1
 
-            WELRITIX.classUI.Language.set_REG("WELRITIX_CultureUI", "es-ES")
+            WELRITIX.classUI.Language.REG("WELRITIX_CultureUI") = "es-ES"
 
             If MsgBox("Quieres reiniciar la aplicación ahora?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Application.Restart()
@@ -562,37 +562,37 @@ Public Class DSCatalog
 
     End Sub
 
-    Private Sub cbxMotor_New_Leave(sender As Object, e As EventArgs)
+    Private Sub cbxMotor_New_Leave(sender As Object, e As EventArgs) Handles cbxMotor_New.Leave
 
         AutoCompleteCombo_Leave(cbxMotor_New)
 
     End Sub
 
-    Private Sub cbxMotor_New_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub cbxMotor_New_KeyUp(sender As Object, e As KeyEventArgs) Handles cbxMotor_New.KeyUp
 
         AutoCompleteCombo_KeyUp(cbxMotor_New, e)
 
     End Sub
 
-    Private Sub cbxAno_Leave(sender As Object, e As EventArgs)
+    Private Sub cbxAno_Leave(sender As Object, e As EventArgs) Handles cbxAno.Leave
 
         AutoCompleteCombo_Leave(cbxAno)
 
     End Sub
 
-    Private Sub cbxAno_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub cbxAno_KeyUp(sender As Object, e As KeyEventArgs) Handles cbxAno.KeyUp
 
         AutoCompleteCombo_KeyUp(cbxAno, e)
 
     End Sub
 
-    Private Sub cbxAnoFinal_Leave(sender As Object, e As EventArgs)
+    Private Sub cbxAnoFinal_Leave(sender As Object, e As EventArgs) Handles cbxAnoFinal.Leave
 
         AutoCompleteCombo_Leave(cbxAnoFinal)
 
     End Sub
 
-    Private Sub cbxcbxAnoFinal_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub cbxcbxAnoFinal_KeyUp(sender As Object, e As KeyEventArgs) Handles cbxAnoFinal.KeyUp
 
         AutoCompleteCombo_KeyUp(cbxAnoFinal, e)
 

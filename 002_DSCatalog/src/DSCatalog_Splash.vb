@@ -283,9 +283,9 @@ Public Class DSCatalog_Splash
             If UserInterface.DSCatalog_Install.CheckCompany(IdCliente) = 1 Then
                 ' A zero id is never written, so it cannot overwrite a stored one.
                 If IdCliente > 0 Then
-                    Language.set_REG("WELRITIX_IdClient", IdCliente)
+                    Language.REG("WELRITIX_IdClient") = IdCliente
                 End If
-                Language.set_REG("WELRITIX_Setup", "OK")
+                Language.REG("WELRITIX_Setup") = "OK"
 
             End If
         Catch ex As Exception
