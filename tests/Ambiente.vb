@@ -12,6 +12,24 @@ Public Module Ambiente
     Public ReadOnly Nuvem As String = Path.Combine(Pasta, "Nuvem-teste.db")
     Public ReadOnly Local As String = Path.Combine(AppDados, "WELRITIX_DSCatalog.db")
 
+    Private Inicio() As String
+
+    ''' <summary>
+    ''' The program's first start, made once on this run's empty ApplicationData and registry by
+    ''' Rebuild.check_Install: the values its readers then see. Every test that writes the registry
+    ''' calls this first, as Mono cannot forget a key in the process that used it.
+    ''' </summary>
+    Public Function PrimeiroInicio() As String()
+        If Inicio Is Nothing Then
+            Integracao.FormClose()
+            If Directory.Exists(AppDados) Then Directory.Delete(AppDados, True)
+            Rebuild.check_Install()
+            Dim Chave As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\WELRITIX_DSCatalog\")
+            Inicio = {"WELRITIX_CultureUI", "WELRITIX_Font", "WELRITIX_IdClient", "WELRITIX_Setup", "WELRITIX_SetupLocal", "WELRITIX_Version"}.Select(Function(n) CStr(Chave.GetValue(n))).ToArray
+        End If
+        Return Inicio
+    End Function
+
     ''' <summary>
     ''' Copies both databases afresh; with Copiar the catalogue is then copied down, as at start.
     ''' </summary>
@@ -51,6 +69,19 @@ Public Module Ambiente
             Acao()
         End Using
         Return Textos
+    End Function
+
+    ''' <summary>
+    ''' Lets the screens work, background workers' completions included, until Condicao holds or
+    ''' 20 seconds pass.
+    ''' </summary>
+    Public Function Esperar(Condicao As Func(Of Boolean)) As Boolean
+        Dim Limite As Date = Now.AddSeconds(20)
+        Do Until Condicao() OrElse Now > Limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return Condicao()
     End Function
 
     ''' <summary>

@@ -93,13 +93,7 @@ Public Class UserInterfaceTests
 
     <Fact>
     Public Sub check_Install_WritesTheDefaultsOnce_AndCopiesTheFilesAndTheDatabase()
-        Integracao.FormClose()
-        If Directory.Exists(AppDados) Then Directory.Delete(AppDados, True)
-        Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\WELRITIX_DSCatalog", False)
-
-        Rebuild.check_Install()
-        Dim Chave As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\WELRITIX_DSCatalog\")
-        Assert.Equal({"pt-BR", "NOK", "0", "NOK", "NOK", "2.18.10.1"}, {"WELRITIX_CultureUI", "WELRITIX_Font", "WELRITIX_IdClient", "WELRITIX_Setup", "WELRITIX_SetupLocal", "WELRITIX_Version"}.Select(Function(n) Chave.GetValue(n)))
+        Assert.Equal({"pt-BR", "NOK", "0", "NOK", "NOK", "2.18.10.1"}, PrimeiroInicio())
         For Each Arquivo As String In {"Install/MyriadPro-Bold.otf", "Install/MyriadPro-Semibold.otf", "Install/myriadpro-regular-webfont.ttf", "WELRITIX.classNetFramework.dll", "DS-CatalogFramework.exe", "DS-CatalogAutoUpdate.exe", "ICSharpCode.SharpZipLib.dll", "WELRITIX_DSCatalog.db"}
             Assert.True(File.Exists(Path.Combine(AppDados, Arquivo)), Arquivo)
         Next
@@ -111,6 +105,7 @@ Public Class UserInterfaceTests
 
     <Fact>
     Public Sub Language_REG_WritesWhereTheReadersLook()
+        PrimeiroInicio()
         Language.REG("WELRITIX_Font") = "OK"
         Assert.Equal("OK", Registry.CurrentUser.OpenSubKey("SOFTWARE\WELRITIX_DSCatalog\").GetValue("WELRITIX_Font"))
         Assert.Equal("OK", Language.REG("WELRITIX_Font"))

@@ -114,7 +114,7 @@ Public Class DSCatalog_Install
         Try
             setLog(Log.Tipo.INF, "DS-Catalog", "DSCatalog_Install", 6006, "BackgroundWorker1_DoWork", "Started", Now)
             Dim MyProcess As New System.Diagnostics.Process
-            MyProcess.StartInfo.FileName = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\" & "WELRITIX_DSCatalog" & "\DS-CatalogFramework.exe"
+            MyProcess.StartInfo.FileName = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "WELRITIX_DSCatalog", "DS-CatalogFramework.exe")
             MyProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             MyProcess.Start()
             ' This waits on the worker thread, not the UI thread. Exceptions are caught here, so
@@ -128,7 +128,7 @@ Public Class DSCatalog_Install
 
     End Sub
 
-    Private Sub cbxPais_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbxPais_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxPais.SelectionChangeCommitted
         Try
             UserInterface.DSCatalog_Install.cbxEstado_SelectionChangeCommitted(cbxEstado, CStr(cbxPais.SelectedValue), Idioma)
         Catch ex As Exception

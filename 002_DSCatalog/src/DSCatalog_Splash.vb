@@ -12,6 +12,12 @@ Public Class DSCatalog_Splash
 
         Rebuild.check_Install()
 
+        Try
+            UserInterface.DSCatalog_Splash.UpdateDB(My.Application.Info.Version.ToString.Replace(".", ""))
+        Catch ex As Exception
+            Log.setLog(Log.Tipo.Exception, "DS-Catalog", "DSCatalog_Splash", 6017, "UpdateDB", "Ex", ex.Message.Replace(";", ","))
+        End Try
+
         Dim regVersion As Microsoft.Win32.RegistryKey = Registry.CurrentUser _
         .OpenSubKey("SOFTWARE\WELRITIX_DSCatalog\")
         Try

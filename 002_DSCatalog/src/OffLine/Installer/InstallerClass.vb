@@ -25,7 +25,7 @@ Public Class InstallerClass
             ' The started program inherits this working directory, so it runs from the install
             ' folder.
             System.IO.Directory.SetCurrentDirectory(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location))
-            System.Diagnostics.Process.Start(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) + "\GALRALIX-Catalog.exe")
+            System.Diagnostics.Process.Start(System.IO.Path.Combine(System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location), "DS-Catalog.exe"))
 
         Catch
         End Try

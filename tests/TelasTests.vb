@@ -1,0 +1,143 @@
+''' <summary>
+''' One test for each screen's job, through the forms' own code.
+''' </summary>
+Public Class TelasTests
+
+    Private Shared Sub Disparar(Controle As Control, Evento As String, Argumento As EventArgs)
+        Controle.GetType.GetMethod(Evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Controle, {Argumento})
+    End Sub
+
+    Private Shared Sub Empresa7()
+        NovosBancos()
+        Call New SINC.Up().setCompany(7, "BR", 25, "Campinas", 1, "Auto Center", "Ana", "ana@localhost", "19 5555-0101", "19 5555-0102")
+        DS_Catalog.My.MyProject.Forms.DSCatalog_Splash.IdCliente = 7
+        DS_Catalog.DSCatalog.Idioma = "pt_BR"
+    End Sub
+
+    <Fact>
+    Public Sub Setup_InstallsTheFontsThroughTheFontInstaller_AndACountryChangeReloadsTheStates()
+        PrimeiroInicio()
+        NovosBancos()
+        Language.REG("WELRITIX_Font") = "NOK"
+        Dim Trabalho As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "Fonts")).Parent.FullName
+        Dim Antes As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Trabalho
+        Try
+            Dim Tela As New DS_Catalog.DSCatalog_Install
+            Tela.Show()
+            Assert.True(Esperar(Function() Language.REG("WELRITIX_Font") = "OK"))
+            Assert.Equal(3, Directory.GetFiles(Path.Combine(Trabalho, "Fonts")).Length)
+
+            Assert.Equal(27, Tela.cbxEstado.Items.Count)
+            Tela.cbxPais.SelectedValue = "AR"
+            Disparar(Tela.cbxPais, "OnSelectionChangeCommitted", EventArgs.Empty)
+            Assert.Equal(24, Tela.cbxEstado.Items.Count)
+            Tela.Close()
+        Finally
+            Environment.CurrentDirectory = Antes
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SearchResults_TheSelectedProductShowsItsApplicationsPictureAndSimilarCodes()
+        NovosBancos()
+        UserInterface.QueryOutput_Filter = ""
+        Dim Tela As New DS_Catalog.DSCatalog_Busca
+        Tela.Show()
+        UserInterface.DSCatalog.txtBusca_KeyUp(Tela.dgvFiltro, "DS1010", "pt_BR")
+        Tela.dgvFiltro.Rows(0).Selected = True
+        Assert.Equal(3, Tela.dgvAplicacao.Rows.Count)
+        Assert.Equal(New Size(160, 120), Tela.picZoom.Image.Size)
+        Assert.Equal(2, Tela.dgvCodigosSimilares.Rows.Count)
+        Assert.Equal("DS-1010 - Freios", Tela.lblDescricao.Text)
+        Tela.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Details_AreFilledForTheProduct_AndTheViewIsRecorded()
+        NovosBancos()
+        UserInterface.QueryOutput_Filter = ""
+        Dim Tela As New DS_Catalog.DSCatalog_Busca
+        Tela.Show()
+        UserInterface.DSCatalog.txtBusca_KeyUp(Tela.dgvFiltro, "DS1010", "pt_BR")
+        Tela.dgvFiltro.Rows(0).Selected = True
+        Disparar(Tela.dgvFiltro, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+
+        Dim Detalhes As DS_Catalog.DSCatalog_Busca_Detalhes = DS_Catalog.DSCatalog.frmBuscaDetalhes
+        Assert.Equal(3, Detalhes.dgvAplicacao.Rows.Count)
+        Assert.Equal(2, Detalhes.dgvCodigosSimilares.Rows.Count)
+        Assert.Equal(UserInterface.DSCatalog_Busca_Detalhes.getCaracteristica("DS-1010", "pt_BR"), Detalhes.txtTecnica.Text)
+        Assert.Equal(New Size(160, 120), Detalhes.pic3.Image.Size)
+        Assert.Equal({"DS-1010"}, Coluna(Consulta(Local, "SELECT CodigoDS FROM Clique"), "CodigoDS"))
+        Tela.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SendMail_FillsTheTemplateAndSendsItToTheDepartment()
+        Empresa7()
+        Using Servidor As New ServidorSmtp
+            Consulta(Local, "UPDATE SMTP SET Servidor = @p0, Porta = @p1", "127.0.0.1", Servidor.Porta.ToString)
+            Dim Tela As New DS_Catalog.DSCatalog_SendMail
+            Tela.Show()
+            Tela.txtAssunto.Text = "DS-1010 - Freios"
+            Tela.txtMensagem.Text = "Qual o prazo de entrega?"
+            Tela.cbxSetor.SelectedValue = "vendas@localhost"
+            Dim Mensagens As List(Of String) = Respondendo(DialogResult.OK, Sub()
+                                                                                  Tela.btnEnviar.PerformClick()
+                                                                                  Esperar(Function() Tela.btnEnviar.Enabled)
+                                                                              End Sub)
+            Dim Mensagem As String = Servidor.Mensagem()
+            Assert.Equal({Language.MsgBox_sendMail}, Mensagens)
+            Assert.Contains("To: vendas@localhost", Mensagem)
+            For Each Texto As String In {"7", "Ana", "ana@localhost", "19 5555-0101 - 19 5555-0102", "DS-1010 - Freios [pt-BR]", "Qual o prazo de entrega?"}
+                Assert.Contains(Texto, Mensagem)
+            Next
+            Assert.DoesNotContain("{", Mensagem)
+            Tela.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Registration_LoadsTheCompanyIntoItsFields_AndSavesAChange()
+        Empresa7()
+        Dim Tela As New DS_Catalog.DSCatalog_Cadastro
+        Tela.Show()
+        Assert.Equal({"Brasil", "São Paulo", "Campinas", "Varejo de autopeças", "Auto Center", "Ana"}, {Tela.cbxPais.Text, Tela.cbxEstado.Text, Tela.txtCidade.Text, Tela.cbxRamo.Text, Tela.txtNomeEmpresa.Text, Tela.txtNomeUsuario.Text})
+
+        Tela.txtCidade.Text = "Santos"
+        Assert.Equal({Language.Msg_CadastroAtualizado}, Respondendo(DialogResult.OK, Sub() Tela.btnAtualizar.PerformClick()))
+        Assert.Equal("Santos", Integracao.getMyCompany(7).Rows(0)("Cidade"))
+        Tela.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Update_TheWorkerRecordsTheLastCheck()
+        NovosBancos()
+        Dim Tela As New DS_Catalog.DSCatalog_Update
+        Tela.Show()
+        Respondendo(DialogResult.No, Sub()
+                                         Tela.btnOnLine.PerformClick()
+                                         Esperar(Function() Tela.btnOnLine.Visible)
+                                     End Sub)
+        Dim Verificacao As Date = Consulta(Local, "SELECT Data FROM Controle WHERE Chave = @p0", "UltimaVerificacao").Rows(0)(0)
+        Assert.InRange(Verificacao, Now.AddMinutes(-1), Now)
+        Assert.StartsWith(Language.lblUltimaVerificacao, Tela.lblUltimaVerificacao.Text)
+        Tela.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Upgrade_InModeOne_StartsTheUpdaterWithTheCloudsVersion()
+        NovosBancos()
+        Dim Recebido As String = Path.Combine(AppDados, "DS-CatalogAutoUpdate.txt")
+        File.Delete(Recebido)
+        Dim Fechar As Boolean
+        Assert.Single(Respondendo(DialogResult.Yes, Sub() UserInterface.DSCatalog_Update.getUpgrade("218101", "pt_BR", Fechar)))
+        Assert.True(Fechar)
+        Assert.True(Esperar(Function() File.Exists(Recebido)))
+        Dim Campos() As String = File.ReadAllLines(Recebido)
+        Assert.Equal({"1", "2.18.11.0", "9b1f8c3e2d7a4b6c8e0f1a2b3c4d5e6f", "DS-Catalog-2.18.11.0.zip", "False", "localhost", "updates/2.18.11.0"}, Campos.Take(7))
+        Assert.EndsWith("\DS-Catalog.exe", Campos(7))
+        Assert.Equal("1", Campos(8))
+    End Sub
+
+End Class
