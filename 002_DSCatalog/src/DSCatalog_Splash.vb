@@ -159,7 +159,7 @@ Public Class DSCatalog_Splash
         End Try
         Application.DoEvents()
 
-        ' The filter lists load here, before the update starts. DoWork reloads them only if
+        ' The filter lists load here, before the update starts. Its completion reloads them only if
         ' cbxLinha_New is still empty.
         Load_cbxLinha()
 
@@ -236,12 +236,6 @@ Public Class DSCatalog_Splash
 
         End Try
 
-        If DSCatalog.cbxLinha_New.Items.Count <= 0 Then
-            Application.DoEvents()
-            Load_cbxLinha()
-
-        End If
-
         Try
             Dim statVersion As Boolean
             UserInterface.DSCatalog_Update.getUpgrade(My.Application.Info.Version.ToString.Replace(".", ""), DSCatalog.Idioma, statVersion)
@@ -259,6 +253,13 @@ Public Class DSCatalog_Splash
     End Sub
 
     Private Sub BackgroundWorkerLoad_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorkerLoad.RunWorkerCompleted
+        ' Here, not in DoWork: a form's default instance belongs to the thread that uses it, so only
+        ' this thread reaches the lists on screen.
+        If DSCatalog.cbxLinha_New.Items.Count <= 0 Then
+            Application.DoEvents()
+            Load_cbxLinha()
+
+        End If
         DSCatalog.picUpdate.Visible = False
         DSCatalog.TimerGetUpdate.Enabled = True
         ' The text ends with the date and the time in 24-hour form, such as 14:05.

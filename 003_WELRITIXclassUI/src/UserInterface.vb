@@ -440,6 +440,10 @@ Public Class UserInterface
                     Exit Sub
                 End If
 
+                ' Under Mono a screen shown in pnlFiltro after the panel covers it until the panel is
+                ' shown again.
+                pnlFiltroAvancado.Hide()
+                pnlFiltroAvancado.Show()
                 While pnlFiltroAvancado.Height < _Height_BuscaAvancada
                     pnlFiltroAvancado.Height += 20
                     Application.DoEvents()
@@ -454,6 +458,9 @@ Public Class UserInterface
             Try
                 ' A menu narrower than 200 opens; a full-width one closes.
                 If pnlMenuLateral.Width < _Width_MenuLateral Then
+                    ' Shown again so that, under Mono, it comes above the screen in pnlFiltro.
+                    pnlMenuLateral.Hide()
+                    pnlMenuLateral.Show()
                     While pnlMenuLateral.Width < _Width_MenuLateral
                         pnlMenuLateral.Width += 40
                         Application.DoEvents()
