@@ -7,6 +7,19 @@ Public Class TelasTests
         Controle.GetType.GetMethod(Evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Controle, {Argumento})
     End Sub
 
+    ''' <summary>
+    ''' The search results screen with DS-1010 found and chosen.
+    ''' </summary>
+    Private Shared Function BuscaDS1010() As DS_Catalog.DSCatalog_Busca
+        NovosBancos()
+        UserInterface.QueryOutput_Filter = ""
+        Dim Tela As New DS_Catalog.DSCatalog_Busca
+        Tela.Show()
+        UserInterface.DSCatalog.txtBusca_KeyUp(Tela.dgvFiltro, "DS1010", "pt_BR")
+        Tela.dgvFiltro.Rows(0).Selected = True
+        Return Tela
+    End Function
+
     Private Shared Sub Empresa7()
         NovosBancos()
         Call New SINC.Up().setCompany(7, "BR", 25, "Campinas", 1, "Auto Center", "Ana", "ana@localhost", "19 5555-0101", "19 5555-0102")
@@ -40,12 +53,7 @@ Public Class TelasTests
 
     <Fact>
     Public Sub SearchResults_TheSelectedProductShowsItsApplicationsPictureAndSimilarCodes()
-        NovosBancos()
-        UserInterface.QueryOutput_Filter = ""
-        Dim Tela As New DS_Catalog.DSCatalog_Busca
-        Tela.Show()
-        UserInterface.DSCatalog.txtBusca_KeyUp(Tela.dgvFiltro, "DS1010", "pt_BR")
-        Tela.dgvFiltro.Rows(0).Selected = True
+        Dim Tela As DS_Catalog.DSCatalog_Busca = BuscaDS1010()
         Assert.Equal(3, Tela.dgvAplicacao.Rows.Count)
         Assert.Equal(New Size(160, 120), Tela.picZoom.Image.Size)
         Assert.Equal(2, Tela.dgvCodigosSimilares.Rows.Count)
@@ -55,12 +63,7 @@ Public Class TelasTests
 
     <Fact>
     Public Sub Details_AreFilledForTheProduct_AndTheViewIsRecorded()
-        NovosBancos()
-        UserInterface.QueryOutput_Filter = ""
-        Dim Tela As New DS_Catalog.DSCatalog_Busca
-        Tela.Show()
-        UserInterface.DSCatalog.txtBusca_KeyUp(Tela.dgvFiltro, "DS1010", "pt_BR")
-        Tela.dgvFiltro.Rows(0).Selected = True
+        Dim Tela As DS_Catalog.DSCatalog_Busca = BuscaDS1010()
         Disparar(Tela.dgvFiltro, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
 
         Dim Detalhes As DS_Catalog.DSCatalog_Busca_Detalhes = DS_Catalog.DSCatalog.frmBuscaDetalhes
