@@ -54,13 +54,14 @@ Public Module Ambiente
     End Function
 
     ''' <summary>
-    ''' Runs Acao while a timer answers each message box it opens with Resposta; returns their texts.
+    ''' Runs Acao while a timer answers each message box it opens with Resposta (with DestaThread,
+    ''' only those of this thread); returns their texts.
     ''' </summary>
-    Public Function Respondendo(Resposta As DialogResult, Acao As Action) As List(Of String)
+    Public Function Respondendo(Resposta As DialogResult, Acao As Action, Optional DestaThread As Boolean = False) As List(Of String)
         Dim Textos As New List(Of String)
         Using Relogio As New Timer With {.Interval = 100}
             AddHandler Relogio.Tick, Sub()
-                                         For Each Caixa As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToArray
+                                         For Each Caixa As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso Not (DestaThread AndAlso f.InvokeRequired)).ToArray
                                              Textos.Add(Caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Caixa))
                                              Caixa.DialogResult = Resposta
                                          Next

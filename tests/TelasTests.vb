@@ -129,6 +129,24 @@ Public Class TelasTests
     End Sub
 
     <Fact>
+    Public Sub Splash_TheStartsUpdateAsksTheUpgradeOnTheScreensThread_AndNoLeavesTheCatalogueUpdated()
+        NovosBancos(False)
+        Dim Splash As DS_Catalog.DSCatalog_Splash = DS_Catalog.My.MyProject.Forms.DSCatalog_Splash
+        Dim Catalogo As DS_Catalog.DSCatalog = DS_Catalog.My.MyProject.Forms.DSCatalog
+        Catalogo.TimerGetUpdate.Enabled = False
+        ' The worker's completion comes to this thread, as to the program's under Application.Run.
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
+        Dim Perguntas As List(Of String) = Respondendo(DialogResult.No, Sub()
+                                                                          Splash.BackgroundWorkerLoad.RunWorkerAsync()
+                                                                          Assert.True(Esperar(Function() Catalogo.TimerGetUpdate.Enabled))
+                                                                      End Sub, True)
+        Assert.Single(Perguntas)
+        Assert.StartsWith(Language.Msg_getUpgrade, Perguntas(0))
+        Assert.StartsWith(Language.lblUltimaVerificacao_Atualizado, Catalogo.lblUltimaVerificacao.Text)
+        Assert.False(Splash.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub Upgrade_InModeOne_StartsTheUpdaterWithTheCloudsVersion()
         NovosBancos()
         Dim Recebido As String = Path.Combine(AppDados, "DS-CatalogAutoUpdate.txt")

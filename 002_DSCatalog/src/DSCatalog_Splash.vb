@@ -236,16 +236,6 @@ Public Class DSCatalog_Splash
 
         End Try
 
-        Try
-            Dim statVersion As Boolean
-            UserInterface.DSCatalog_Update.getUpgrade(My.Application.Info.Version.ToString.Replace(".", ""), DSCatalog.Idioma, statVersion)
-            If statVersion Then
-                Me.Close()
-            End If
-
-        Catch ex As Exception
-
-        End Try
         Application.DoEvents()
 
         Log.CheckLog()
@@ -264,6 +254,22 @@ Public Class DSCatalog_Splash
         DSCatalog.TimerGetUpdate.Enabled = True
         ' The text ends with the date and the time in 24-hour form, such as 14:05.
         DSCatalog.lblUltimaVerificacao.Text = Language.lblUltimaVerificacao_Atualizado & Now.Date & " " & Microsoft.VisualBasic.Now.ToString("HH:mm")
+
+        ' Here too, not in DoWork: on this thread the question sits on top of the screen shown, and
+        ' Close reaches the splash.
+        Try
+            Dim statVersion As Boolean
+            UserInterface.DSCatalog_Update.getUpgrade(My.Application.Info.Version.ToString.Replace(".", ""), DSCatalog.Idioma, statVersion)
+            If statVersion Then
+                Me.Close()
+                ' Mono ignores Close while a dialog is modal, and the question can come before one
+                ' opens: this ends the program in every case.
+                End
+            End If
+
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub Load_cbxLinha()
