@@ -76,6 +76,32 @@ Public Class TelasTests
     End Sub
 
     <Fact>
+    Public Sub Details_ASecondProductShowsItsOwnApplications_AndAHeaderFilterIsAppliedAndRemoved()
+        Dim Tela As DS_Catalog.DSCatalog_Busca = BuscaDS1010()
+        DS_Catalog.My.MyProject.Forms.DSCatalog.Show()
+        For Each Codigo As String In {"DS1010", "DS2030"}
+            UserInterface.DSCatalog.txtBusca_KeyUp(Tela.dgvFiltro, Codigo, "pt_BR")
+            Tela.dgvFiltro.Rows(0).Selected = True
+            Disparar(Tela.dgvFiltro, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Next
+        Dim Detalhes As DS_Catalog.DSCatalog_Busca_Detalhes = DS_Catalog.DSCatalog.frmBuscaDetalhes
+        Dim Grade As DataGridView = Detalhes.dgvAplicacao
+        Assert.Equal({"Onix", "Fox"}, Coluna(Grade, "Modelo"))
+        Assert.False(Grade.Columns("Id").Visible)
+        Assert.Equal({"DS-1010", "DS-2030"}, Coluna(Consulta(Local, "SELECT CodigoDS FROM Clique"), "CodigoDS"))
+
+        Grade.CurrentCell = Grade.Rows(0).Cells("Modelo")
+        Disparar(Grade, "OnKeyDown", New KeyEventArgs(Keys.Alt Or Keys.Down))
+        Dim Lista As ContextMenuStrip = GetType(DataGridViewAutoFilter.DataGridViewAutoFilterColumnHeaderCell).GetField("dropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grade.Columns("Modelo").HeaderCell)
+        Lista.Items.Cast(Of ToolStripItem).First(Function(Item) Item.Text = "Fox").PerformClick()
+        Assert.Equal({"Fox"}, Coluna(Grade, "Modelo"))
+        Assert.Equal({"Filtered: 1 of 2", "True"}, {Detalhes.filterStatusLabel.Text, Detalhes.showAllLabel.Visible.ToString})
+        Detalhes.showAllLabel.PerformClick()
+        Assert.Equal({"Onix", "Fox"}, Coluna(Grade, "Modelo"))
+        Tela.Close()
+    End Sub
+
+    <Fact>
     Public Sub SendMail_FillsTheTemplateAndSendsItToTheDepartment()
         Empresa7()
         Using Servidor As New ServidorSmtp

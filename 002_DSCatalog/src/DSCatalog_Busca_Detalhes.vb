@@ -32,7 +32,8 @@ Public Class DSCatalog_Busca_Detalhes
     ''' <summary>
     ''' This can run more than once. Each run with a DataSource wraps the header cells again.
     ''' </summary>
-    Private Sub dataGridView1_BindingContextChanged(sender As Object, e As EventArgs) Handles dgvAplicacao.BindingContextChanged
+    ' Mono raises BindingContextChanged before it binds, so the wrap also follows each binding.
+    Private Sub dataGridView1_BindingContextChanged(sender As Object, e As EventArgs) Handles dgvAplicacao.BindingContextChanged, dgvAplicacao.DataBindingComplete
         Try
             ' Verify that a DataSource is set before using autofilter.
             If Me.dgvAplicacao.DataSource Is Nothing Then
