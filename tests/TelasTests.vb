@@ -102,6 +102,14 @@ Public Class TelasTests
     End Sub
 
     <Fact>
+    Public Sub AboutTheCompany_OpenedFromTheSideMenu_LiesWithinItsPanel()
+        Dim Catalogo As New DS_Catalog.DSCatalog
+        Catalogo.Show()
+        Catalogo.btnSobreDS.PerformClick()
+        Assert.True(Catalogo.pnlFiltro.ClientRectangle.Contains(DS_Catalog.DSCatalog.frmSobreDS.Bounds))
+    End Sub
+
+    <Fact>
     Public Sub SendMail_FillsTheTemplateAndSendsItToTheDepartment()
         Empresa7()
         Using Servidor As New ServidorSmtp

@@ -52,7 +52,6 @@ Partial Class DSCatalog_SobreDS
         '
         'DSCatalog_SobreDS
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.ClientSize = New System.Drawing.Size(782, 424)
@@ -61,7 +60,7 @@ Partial Class DSCatalog_SobreDS
         Me.ForeColor = System.Drawing.SystemColors.ControlLightLight
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "DSCatalog_SobreDS"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "DSCatalog_SobreDS"
         CType(Me.picSobre, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picFAIXA, System.ComponentModel.ISupportInitialize).EndInit()
