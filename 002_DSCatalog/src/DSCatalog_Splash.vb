@@ -186,6 +186,8 @@ Public Class DSCatalog_Splash
             Dim frmSetup As New DSCatalog_Install
             Application.DoEvents()
             frmSetup.ShowDialog()
+            ' A restart from setup has closed every screen; under Mono this instance would go on.
+            If IsDisposed Then End
 
             Try
                 IdCliente = regVersion.GetValue("WELRITIX_IdClient").ToString
@@ -204,6 +206,8 @@ Public Class DSCatalog_Splash
 
         DSCatalog.ShowDialog()
 
+        ' The same after a restart from the catalogue, which under Mono leaves no screen running.
+        If IsDisposed Then End
         Me.Close()
     End Sub
 
