@@ -80,4 +80,23 @@ Public Class DSCatalogTests
         Tela.Close()
     End Sub
 
+    <Fact>
+    Public Sub btnLimparFiltroAvancado_Click_LeavesNoMakerOrLine_SoFiltrarListsWhatItListsWithNothingChosen()
+        NovosBancos()
+        Dim Tela As New DS_Catalog.DSCatalog
+        Tela.Show()
+        UserInterface.DSCatalog.get_cbxMontadora(Tela.cbxMontadora_New, "pt_BR")
+        UserInterface.DSCatalog.get_cbxLinha(Tela.cbxLinha_New, "pt_BR")
+        Tela.btnLimparFiltroAvancado.PerformClick()
+        Tela.btnFiltrar.PerformClick()
+        Dim SemFiltro() As String = {Tela.lblFiltroAvancado.Text, String.Join(",", Coluna(DS_Catalog.DSCatalog.frmBusca.dgvFiltro.DataSource, "CodigoDS"))}
+
+        Tela.cbxMontadora_New.SelectedIndex = Tela.cbxMontadora_New.FindStringExact("Volkswagen")
+        Tela.cbxLinha_New.SelectedIndex = Tela.cbxLinha_New.FindStringExact("Suspensão")
+        Tela.btnLimparFiltroAvancado.PerformClick()
+        Tela.btnFiltrar.PerformClick()
+        Assert.Equal(SemFiltro, {Tela.lblFiltroAvancado.Text, String.Join(",", Coluna(DS_Catalog.DSCatalog.frmBusca.dgvFiltro.DataSource, "CodigoDS"))})
+        Tela.Close()
+    End Sub
+
 End Class

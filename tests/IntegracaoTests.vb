@@ -61,6 +61,8 @@ Public Class IntegracaoTests
         Call New SINC.Deleted().setDelete()
         Assert.Empty(Coluna(Integracao.getBusca("9990", "pt_BR"), "CodigoDS"))
         Assert.DoesNotContain("DS-9990", Coluna(Integracao.getFiltro(0, 0, 0, 0, 0, 0, "pt_BR", ""), "CodigoDS"))
+        ' Fiat Palio's years 2000-2003 come only from DS-9990.
+        Assert.Equal(Enumerable.Range(2004, 9).Select(Function(Ano) Ano.ToString), Coluna(Integracao.getAno(1, 1, "pt_BR"), "Ano"))
     End Sub
 
     <Fact>

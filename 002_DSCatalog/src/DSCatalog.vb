@@ -195,9 +195,13 @@ Public Class DSCatalog
         cbxModelo_New.DataSource = Nothing
         cbxModelo_New.Text = WELRITIX.classUI.Language.cbxText_cbxModelo
 
+        ' Twice: under Mono the first -1 on a bound list moves its position to the first item,
+        ' which selects it again.
+        cbxMontadora_New.SelectedIndex = -1
         cbxMontadora_New.SelectedIndex = -1
         cbxMontadora_New.Text = WELRITIX.classUI.Language.cbxText_cbxMontadora
 
+        cbxLinha_New.SelectedIndex = -1
         cbxLinha_New.SelectedIndex = -1
         cbxLinha_New.Text = WELRITIX.classUI.Language.cbxText_cbxLinha
 

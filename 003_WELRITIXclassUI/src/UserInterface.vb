@@ -440,14 +440,17 @@ Public Class UserInterface
                     Exit Sub
                 End If
 
-                ' Under Mono a screen shown in pnlFiltro after the panel covers it until the panel is
-                ' shown again.
-                pnlFiltroAvancado.Hide()
-                pnlFiltroAvancado.Show()
                 While pnlFiltroAvancado.Height < _Height_BuscaAvancada
                     pnlFiltroAvancado.Height += 20
                     Application.DoEvents()
                 End While
+                ' Under Mono a screen shown in pnlFiltro after the panel covers it: the panel, first
+                ' among its siblings and now with a height, is raised when it is shown again. Mono
+                ' also gives the closed panel 1 pixel, so the steps can end at 141.
+                pnlFiltroAvancado.BringToFront()
+                pnlFiltroAvancado.Hide()
+                pnlFiltroAvancado.Show()
+                pnlFiltroAvancado.Height = _Height_BuscaAvancada
 
                 btnBuscaAvancada.Image = My.Resources.SetaBaixoDupla_23x23_Reverso
             Catch ex As Exception

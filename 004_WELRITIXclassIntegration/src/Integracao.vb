@@ -41,12 +41,13 @@ Public Class Integracao
     End Function
 
     ''' <summary>
-    ''' Every year in which an application of that maker and model is made.
+    ''' Every year in which an application of that maker and model is made, deleted products left out.
     ''' </summary>
     Public Shared Function getAno(IdMontadora As Long, IdModelo As Long, Idioma As String) As DataTable
         Return Tabela(Local, "WITH RECURSIVE Anos(Ano) AS (SELECT MIN(AnoInicial) FROM Aplicacao WHERE IdMontadora = @p0 AND IdModelo = @p1 " &
                       "UNION ALL SELECT Ano + 1 FROM Anos WHERE Ano < (SELECT MAX(AnoFinal) FROM Aplicacao WHERE IdMontadora = @p0 AND IdModelo = @p1)) " &
-                      "SELECT Ano FROM Anos WHERE EXISTS (SELECT 1 FROM Aplicacao WHERE IdMontadora = @p0 AND IdModelo = @p1 AND Anos.Ano BETWEEN AnoInicial AND AnoFinal) ORDER BY Ano", IdMontadora, IdModelo)
+                      "SELECT Ano FROM Anos WHERE EXISTS (SELECT 1 FROM Aplicacao WHERE IdMontadora = @p0 AND IdModelo = @p1 AND Anos.Ano BETWEEN AnoInicial AND AnoFinal " &
+                      "AND CodigoDS IN (SELECT CodigoDS FROM Produto WHERE NOT Deletado)) ORDER BY Ano", IdMontadora, IdModelo)
     End Function
 
     ''' <summary>
