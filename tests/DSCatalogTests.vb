@@ -1,5 +1,17 @@
 Public Class DSCatalogTests
 
+    ''' <summary>
+    ''' The main window on fresh databases, with the makers and lines loaded into the filter.
+    ''' </summary>
+    Private Shared Function ComAsListas() As DS_Catalog.DSCatalog
+        NovosBancos()
+        Dim Tela As New DS_Catalog.DSCatalog
+        Tela.Show()
+        UserInterface.DSCatalog.get_cbxMontadora(Tela.cbxMontadora_New, "pt_BR")
+        UserInterface.DSCatalog.get_cbxLinha(Tela.cbxLinha_New, "pt_BR")
+        Return Tela
+    End Function
+
     <Fact>
     Public Sub preLoadTexto_UpperCasesLetters_LetsTheWhitelistAndTheEditingKeysThrough_AndRejectsTheRest()
         Dim Tela As New DS_Catalog.DSCatalog
@@ -60,11 +72,7 @@ Public Class DSCatalogTests
 
     <Fact>
     Public Sub btnFiltrar_Click_NamesTheChosenFilter_AndListsItsProducts()
-        NovosBancos()
-        Dim Tela As New DS_Catalog.DSCatalog
-        Tela.Show()
-        UserInterface.DSCatalog.get_cbxMontadora(Tela.cbxMontadora_New, "pt_BR")
-        UserInterface.DSCatalog.get_cbxLinha(Tela.cbxLinha_New, "pt_BR")
+        Dim Tela As DS_Catalog.DSCatalog = ComAsListas()
         Tela.cbxMontadora_New.SelectedValue = 1L
         UserInterface.DSCatalog.cbxMontadora_SelectedIndexChanged(Tela.cbxModelo_New, 1, "pt_BR")
         Tela.cbxModelo_New.SelectedValue = 2L
@@ -82,11 +90,7 @@ Public Class DSCatalogTests
 
     <Fact>
     Public Sub btnLimparFiltroAvancado_Click_LeavesNoMakerOrLine_SoFiltrarListsWhatItListsWithNothingChosen()
-        NovosBancos()
-        Dim Tela As New DS_Catalog.DSCatalog
-        Tela.Show()
-        UserInterface.DSCatalog.get_cbxMontadora(Tela.cbxMontadora_New, "pt_BR")
-        UserInterface.DSCatalog.get_cbxLinha(Tela.cbxLinha_New, "pt_BR")
+        Dim Tela As DS_Catalog.DSCatalog = ComAsListas()
         Tela.btnLimparFiltroAvancado.PerformClick()
         Tela.btnFiltrar.PerformClick()
         Dim SemFiltro() As String = {Tela.lblFiltroAvancado.Text, String.Join(",", Coluna(DS_Catalog.DSCatalog.frmBusca.dgvFiltro.DataSource, "CodigoDS"))}
