@@ -73,6 +73,26 @@ Public Module Ambiente
     End Function
 
     ''' <summary>
+    ''' Takes the cloud away after a last check yesterday at 10:00.
+    ''' </summary>
+    Public Sub SemNuvem()
+        Consulta(Local, "INSERT OR REPLACE INTO Controle (Chave, Data) VALUES (@p0, @p1)", "UltimaVerificacao", Now.Date.AddDays(-1).AddHours(10))
+        File.Delete(Nuvem)
+    End Sub
+
+    ''' <summary>
+    ''' Runs Acao as on Windows under a debugger, where a control touched off its own thread throws.
+    ''' </summary>
+    Public Sub SoNaThreadDasTelas(Acao As Action)
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Acao()
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Lets the screens work, background workers' completions included, until Condicao holds or
     ''' 20 seconds pass.
     ''' </summary>

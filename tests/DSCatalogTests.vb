@@ -71,6 +71,18 @@ Public Class DSCatalogTests
     End Sub
 
     <Fact>
+    Public Sub ThePeriodicSync_WithoutTheCloud_ShowsTheLastChecksTime()
+        NovosBancos()
+        SemNuvem()
+        Dim Tela As New DS_Catalog.DSCatalog
+        Tela.Show()
+        Tela.GetType.GetMethod("TimerGetUpdate_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela, {Tela.TimerGetUpdate, EventArgs.Empty})
+        Assert.True(Esperar(Function() Not Tela.picUpdate.Visible))
+        Assert.EndsWith(" 10:00", Tela.lblUltimaVerificacao.Text)
+        Tela.Close()
+    End Sub
+
+    <Fact>
     Public Sub btnFiltrar_Click_NamesTheChosenFilter_AndListsItsProducts()
         Dim Tela As DS_Catalog.DSCatalog = ComAsListas()
         Tela.cbxMontadora_New.SelectedValue = 1L

@@ -119,12 +119,13 @@ Public Class TelasTests
             Tela.txtAssunto.Text = "DS-1010 - Freios"
             Tela.txtMensagem.Text = "Qual o prazo de entrega?"
             Tela.cbxSetor.SelectedValue = "vendas@localhost"
-            Dim Mensagens As List(Of String) = Respondendo(DialogResult.OK, Sub()
-                                                                                  Tela.btnEnviar.PerformClick()
-                                                                                  Esperar(Function() Tela.btnEnviar.Enabled)
-                                                                              End Sub)
+            Dim Mensagens As List(Of String) = Respondendo(DialogResult.OK, Sub() SoNaThreadDasTelas(Sub()
+                                                                                                        Tela.btnEnviar.PerformClick()
+                                                                                                        Esperar(Function() Tela.btnEnviar.Enabled)
+                                                                                                    End Sub))
             Dim Mensagem As String = Servidor.Mensagem()
             Assert.Equal({Language.MsgBox_sendMail}, Mensagens)
+            Assert.Equal("", Tela.txtMensagem.Text)
             Assert.Contains("To: vendas@localhost", Mensagem)
             For Each Texto As String In {"7", "Ana", "ana@localhost", "19 5555-0101 - 19 5555-0102", "DS-1010 - Freios [pt-BR]", "Qual o prazo de entrega?"}
                 Assert.Contains(Texto, Mensagem)
@@ -148,22 +149,33 @@ Public Class TelasTests
     End Sub
 
     <Fact>
-    Public Sub Update_TheWorkerRecordsTheLastCheck()
+    Public Sub Update_TheWorkerRecordsTheLastCheck_WithoutTheCloudTheCatalogueShowsItsTime_AndYesToTheUpgradeClosesTheScreen()
         NovosBancos()
         Dim Tela As New DS_Catalog.DSCatalog_Update
         Tela.Show()
-        Respondendo(DialogResult.No, Sub()
-                                         Tela.btnOnLine.PerformClick()
-                                         Esperar(Function() Tela.btnOnLine.Visible)
-                                     End Sub)
+        Dim Atualizar As Action = Sub()
+                                      Tela.btnOnLine.PerformClick()
+                                      Esperar(Function() Tela.btnOnLine.Visible)
+                                  End Sub
+        Respondendo(DialogResult.No, Atualizar)
         Dim Verificacao As Date = Consulta(Local, "SELECT Data FROM Controle WHERE Chave = @p0", "UltimaVerificacao").Rows(0)(0)
         Assert.InRange(Verificacao, Now.AddMinutes(-1), Now)
         Assert.StartsWith(Language.lblUltimaVerificacao, Tela.lblUltimaVerificacao.Text)
-        Tela.Close()
+
+        SemNuvem()
+        Atualizar()
+        Assert.EndsWith(" 10:00", DS_Catalog.My.MyProject.Forms.DSCatalog.lblUltimaVerificacao.Text)
+
+        NovosBancos()
+        Respondendo(DialogResult.Yes, Sub() SoNaThreadDasTelas(Sub()
+                                                                  Tela.btnOnLine.PerformClick()
+                                                                  Esperar(Function() Tela.IsDisposed)
+                                                              End Sub))
+        Assert.True(Tela.IsDisposed)
     End Sub
 
     <Fact>
-    Public Sub Splash_TheStartsUpdateAsksTheUpgradeOnTheScreensThread_AndNoLeavesTheCatalogueUpdated()
+    Public Sub Splash_TheStartsUpdateAsksTheUpgradeOnTheScreensThread_AndNoLeavesTheCatalogueUpdated_WithoutTheCloudAtTheLastCheck()
         NovosBancos(False)
         Dim Splash As DS_Catalog.DSCatalog_Splash = DS_Catalog.My.MyProject.Forms.DSCatalog_Splash
         Dim Catalogo As DS_Catalog.DSCatalog = DS_Catalog.My.MyProject.Forms.DSCatalog
@@ -178,6 +190,11 @@ Public Class TelasTests
         Assert.StartsWith(Language.Msg_getUpgrade, Perguntas(0))
         Assert.StartsWith(Language.lblUltimaVerificacao_Atualizado, Catalogo.lblUltimaVerificacao.Text)
         Assert.False(Splash.IsDisposed)
+
+        SemNuvem()
+        Splash.BackgroundWorkerLoad.RunWorkerAsync()
+        Assert.True(Esperar(Function() Not Splash.BackgroundWorkerLoad.IsBusy))
+        Assert.EndsWith(" 10:00", Catalogo.lblUltimaVerificacao.Text)
     End Sub
 
     <Fact>

@@ -441,9 +441,10 @@ Public Class DSCatalog
 
         picUpdate.Visible = False
 
-        ' A Date at midnight converts to its date part only, so the label reads the date followed
-        ' by hours and minutes.
-        lblUltimaVerificacao.Text = WELRITIX.classUI.Language.lblUltimaVerificacao_Atualizado & Now.Date & " " & Now.ToString("HH:mm")
+        ' The last check's time, which a failed sync leaves as it was. A Date at midnight converts
+        ' to its date part only, so the label reads the date followed by hours and minutes.
+        Dim Verificacao As Date = WELRITIX.classUI.UserInterface.DSCatalog_SobreApp.getLastCheck()
+        lblUltimaVerificacao.Text = WELRITIX.classUI.Language.lblUltimaVerificacao_Atualizado & Verificacao.Date & " " & Verificacao.ToString("HH:mm")
 
     End Sub
 

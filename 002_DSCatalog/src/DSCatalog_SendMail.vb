@@ -83,14 +83,16 @@ Public Class DSCatalog_SendMail
         ' Disabled until RunWorkerCompleted re-enables it, so RunWorkerAsync is not called again
         ' while the worker is still busy.
         btnEnviar.Enabled = False
-        ' The department is read here, before the worker starts.
+        ' The department and the texts are read here, before the worker starts, as only this
+        ' thread may touch the controls: body, sender, subject and message.
         Setor = cbxSetor.SelectedValue
-        BackgroundWorker1.RunWorkerAsync()
+        BackgroundWorker1.RunWorkerAsync({txtHTML.Text, txtDe.Text, txtAssunto.Text, txtMensagem.Text})
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 
-        Dim msgBody As String = txtHTML.Text
+        Dim Textos() As String = e.Argument
+        Dim msgBody As String = Textos(0)
         Try
             ' If dtCompany has no rows, the placeholder is left in the body as literal text.
             msgBody = msgBody.Replace("{UserId}", dtCompany.Rows(0)("Id").ToString)
@@ -102,32 +104,34 @@ Public Class DSCatalog_SendMail
         Catch ex As Exception
 
         End Try
-        msgBody = msgBody.Replace("{Email}", txtDe.Text)
+        msgBody = msgBody.Replace("{Email}", Textos(1))
         Try
             msgBody = msgBody.Replace("{Telefone}", dtCompany.Rows(0)("Telefone").ToString & " - " & dtCompany.Rows(0)("Fax").ToString)
         Catch ex As Exception
 
         End Try
         ' Example: subject "Pedido" with Idioma "pt_BR" gives "Pedido [pt-BR]".
-        msgBody = msgBody.Replace("{Assunto}", txtAssunto.Text & " [" & DSCatalog.Idioma.Replace("_", "-") & "]")
-        msgBody = msgBody.Replace("{Mensagem}", txtMensagem.Text)
+        msgBody = msgBody.Replace("{Assunto}", Textos(2) & " [" & DSCatalog.Idioma.Replace("_", "-") & "]")
+        msgBody = msgBody.Replace("{Mensagem}", Textos(3))
         ' Now is turned into text using the culture set in the constructor.
         msgBody = msgBody.Replace("{DataEnvio}", Now)
 
         Try
-            If Mail.sendMail(smtp, port, pwd, user, Setor, recp1, recp2, txtAssunto.Text, msgBody) Then
-                MsgBox(Language.MsgBox_sendMail, MsgBoxStyle.Information)
-                txtMensagem.Text = ""
-            Else
-                MsgBox(Language.MsgBox_sendMailFail, MsgBoxStyle.Exclamation)
-            End If
+            e.Result = Mail.sendMail(smtp, port, pwd, user, Setor, recp1, recp2, Textos(2), msgBody)
         Catch ex As Exception
-
+            Log.setLog(Log.Tipo.nErro, "DS-Catalog", "DSCatalog_SendMail", 6018, "BackgroundWorker1_DoWork", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         btnEnviar.Enabled = True
+        ' The answer is given here, on the screens' thread; a send that threw counts as failed.
+        If e.Result Then
+            MsgBox(Language.MsgBox_sendMail, MsgBoxStyle.Information)
+            txtMensagem.Text = ""
+        Else
+            MsgBox(Language.MsgBox_sendMailFail, MsgBoxStyle.Exclamation)
+        End If
     End Sub
 
 End Class

@@ -256,8 +256,10 @@ Public Class DSCatalog_Splash
         End If
         DSCatalog.picUpdate.Visible = False
         DSCatalog.TimerGetUpdate.Enabled = True
-        ' The text ends with the date and the time in 24-hour form, such as 14:05.
-        DSCatalog.lblUltimaVerificacao.Text = Language.lblUltimaVerificacao_Atualizado & Now.Date & " " & Microsoft.VisualBasic.Now.ToString("HH:mm")
+        ' The text ends with the last check's date and time in 24-hour form, such as 14:05; a failed
+        ' update leaves that time as it was.
+        Dim Verificacao As Date = UserInterface.DSCatalog_SobreApp.getLastCheck()
+        DSCatalog.lblUltimaVerificacao.Text = Language.lblUltimaVerificacao_Atualizado & Verificacao.Date & " " & Verificacao.ToString("HH:mm")
 
         ' Here too, not in DoWork: on this thread the question sits on top of the screen shown, and
         ' Close reaches the splash.

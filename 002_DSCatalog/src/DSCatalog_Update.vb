@@ -65,6 +65,27 @@ Public Class DSCatalog_Update
             Exit Try
         End Try
 
+    End Sub
+
+    Private Sub BackgroundWorkerLoad_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerUpdate.RunWorkerCompleted
+        Try
+            'Avisar que o trabalho acabou
+            DSCatalog.picUpdate.Visible = False
+            ' This undoes what the click handler hid or showed, and it runs even when the worker's
+            ' steps failed.
+            btnOnLine.Visible = True
+            PictureBox1.Visible = False
+            ' The last check's time, which a failed update leaves as it was.
+            Dim Verificacao As Date = UserInterface.DSCatalog_SobreApp.getLastCheck()
+            lblUltimaVerificacao.Text = Language.lblUltimaVerificacao() & " " & Verificacao
+            DSCatalog.lblUltimaVerificacao.Text = Language.lblUltimaVerificacao_Atualizado() & Verificacao.Date & " " & Verificacao.ToString("HH:mm")
+        Catch ex As Exception
+            ' This fallback text is fixed English and is not localized.
+            lblUltimaVerificacao.Text = "Last update check: ERROR"
+            Exit Try
+        End Try
+
+        ' Here, not in DoWork: the question and Close belong to the screens' thread.
         'Updating version
         Dim UpgradeBlock As Boolean
         Try
@@ -80,24 +101,6 @@ Public Class DSCatalog_Update
                 Me.Close()
             End If
         Catch ex As Exception
-            Exit Try
-        End Try
-
-    End Sub
-
-    Private Sub BackgroundWorkerLoad_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerUpdate.RunWorkerCompleted
-        Try
-            'Avisar que o trabalho acabou
-            DSCatalog.picUpdate.Visible = False
-            ' This undoes what the click handler hid or showed, and it runs even when the worker's
-            ' steps failed.
-            btnOnLine.Visible = True
-            PictureBox1.Visible = False
-            lblUltimaVerificacao.Text = Language.lblUltimaVerificacao() & " " & UserInterface.DSCatalog_SobreApp.getLastCheck()
-            DSCatalog.lblUltimaVerificacao.Text = Language.lblUltimaVerificacao_Atualizado() & Now.Date & " " & Now.ToString("HH:mm")
-        Catch ex As Exception
-            ' This fallback text is fixed English and is not localized.
-            lblUltimaVerificacao.Text = "Last update check: ERROR"
             Exit Try
         End Try
     End Sub
