@@ -28,7 +28,7 @@ Public Class TelasTests
     End Sub
 
     <Fact>
-    Public Sub Setup_InstallsTheFontsThroughTheFontInstaller_AndACountryChangeReloadsTheStates()
+    Public Sub Setup_InstallsTheFontsThroughTheFontInstaller_AndACountryChangeReloadsTheStates_WithOrWithoutTheFontValue()
         PrimeiroInicio()
         NovosBancos()
         Language.REG("WELRITIX_Font") = "NOK"
@@ -45,6 +45,13 @@ Public Class TelasTests
             Tela.cbxPais.SelectedValue = "AR"
             Disparar(Tela.cbxPais, "OnSelectionChangeCommitted", EventArgs.Empty)
             Assert.Equal(24, Tela.cbxEstado.Items.Count)
+            Tela.Close()
+
+            ' Without the font value the lists are filled all the same.
+            Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\WELRITIX_DSCatalog\", True).DeleteValue("WELRITIX_Font")
+            Tela = New DS_Catalog.DSCatalog_Install
+            Tela.Show()
+            Assert.Equal(27, Tela.cbxEstado.Items.Count)
             Tela.Close()
         Finally
             Environment.CurrentDirectory = Antes
@@ -136,7 +143,7 @@ Public Class TelasTests
     End Sub
 
     <Fact>
-    Public Sub Registration_LoadsTheCompanyIntoItsFields_AndSavesAChange()
+    Public Sub Registration_LoadsTheCompanyIntoItsFields_AndSavesAChange_OrTellsTheFailure()
         Empresa7()
         Dim Tela As New DS_Catalog.DSCatalog_Cadastro
         Tela.Show()
@@ -145,6 +152,10 @@ Public Class TelasTests
         Tela.txtCidade.Text = "Santos"
         Assert.Equal({Language.Msg_CadastroAtualizado}, Respondendo(DialogResult.OK, Sub() Tela.btnAtualizar.PerformClick()))
         Assert.Equal("Santos", Integracao.getMyCompany(7).Rows(0)("Cidade"))
+
+        ' A save that fails, here with the local database gone, is told.
+        File.Delete(Local)
+        Assert.Single(Respondendo(DialogResult.OK, Sub() Tela.btnAtualizar.PerformClick()))
         Tela.Close()
     End Sub
 

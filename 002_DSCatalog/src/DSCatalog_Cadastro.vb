@@ -26,6 +26,8 @@ Public Class DSCatalog_Cadastro
             With WELRITIX.classUI.UserInterface.DSCatalog_Cadastro.getMyCompany(DSCatalog_Splash.IdCliente)
                 ' With zero or several rows, the fields stay empty and Id stays 0.
                 If .Rows.Count = 1 Then
+                    ' First, so that a field that fails below leaves the save aimed at this company.
+                    Id = CLng(.Rows(0)("Id").ToString)
                     cbxPais.SelectedValue = .Rows(0)("Pais").ToString
                     ' Setting SelectedValue does not raise SelectionChangeCommitted, so the
                     ' handler is called directly to fill the state list before a state is
@@ -41,7 +43,6 @@ Public Class DSCatalog_Cadastro
                     txtEmail.Text = .Rows(0)("Email").ToString
                     txtTelefone.Text = .Rows(0)("Telefone").ToString
                     txtFax.Text = .Rows(0)("Fax").ToString
-                    Id = CLng(.Rows(0)("Id").ToString)
                 End If
             End With
         Catch ex As Exception
@@ -61,6 +62,7 @@ Public Class DSCatalog_Cadastro
                 MsgBox(WELRITIX.classUI.Language.Msg_CadastroAtualizado(), MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 

@@ -60,8 +60,9 @@ Public Class DSCatalog_Install
         Try
             regCur = Registry.CurrentUser.OpenSubKey("SOFTWARE\WELRITIX_DSCatalog\")
             ' The framework installer runs only while this value is "NOK"; on completion it is set
-            ' to "OK", so it is not run again.
-            If regCur.GetValue("WELRITIX_Font").ToString = "NOK" Then
+            ' to "OK", so it is not run again. A missing key or value runs nothing and still lets the
+            ' lists below be filled.
+            If CStr(regCur?.GetValue("WELRITIX_Font")) = "NOK" Then
                 BackgroundWorker1.RunWorkerAsync()
             End If
 
@@ -218,11 +219,13 @@ Public Class DSCatalog_Install
             End Try
 
             ' The form closes whether or not the cloud or local save succeeded; only an exception
-            ' before this line keeps it open.
+            ' before this line keeps it open, with Next enabled again.
             Me.Close()
 
         Catch ex As Exception
             setLog(Log.Tipo.ERR, "DS-Catalog", "DSCatalog_Install", 6009, "btnProximo_Click", "Ex", ex.Message.Replace(";", ","))
+            ' The form stays open, so Next can be tried again.
+            btnProximo.Enabled = True
         Finally
             ' This restores the cursor on both the success and the exception path.
             Cursor.Current = Cursors.Default
