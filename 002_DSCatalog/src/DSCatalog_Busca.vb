@@ -145,7 +145,7 @@ Public Class DSCatalog_Busca
             DSCatalog.frmBuscaDetalhes.pic1.Image = My.Resources.imgErro
             DSCatalog.frmBuscaDetalhes.pic2.Image = My.Resources.imgErro
             DSCatalog.frmBuscaDetalhes.pic3.Image = My.Resources.imgErro
-            UserInterface.DSCatalog.get_img(DSCatalog.frmBuscaDetalhes.picZoom, DSCatalog.frmBuscaDetalhes.pic1, DSCatalog.frmBuscaDetalhes.pic2, DSCatalog.frmBuscaDetalhes.pic3, dgvFiltro.Rows(dgvFiltro.SelectedRows.Item(0).Index).Cells("CodigoDS").Value)
+            UserInterface.DSCatalog.get_img(DSCatalog.frmBuscaDetalhes.picZoom, DSCatalog.frmBuscaDetalhes.pic1, DSCatalog.frmBuscaDetalhes.pic2, DSCatalog.frmBuscaDetalhes.pic3, CodigoDS)
             DSCatalog.frmBuscaDetalhes.picZoom.SizeMode = PictureBoxSizeMode.Zoom
             DSCatalog.frmBuscaDetalhes.pic1.SizeMode = PictureBoxSizeMode.Zoom
             DSCatalog.frmBuscaDetalhes.pic2.SizeMode = PictureBoxSizeMode.Zoom
@@ -170,7 +170,7 @@ Public Class DSCatalog_Busca
             ' Blocks until the zoom window closes. The window shows the same Image instance as
             ' picZoom.
             frm.ShowDialog()
-            frm = Nothing
+            frm.Dispose()
         Catch ex As Exception
         End Try
 

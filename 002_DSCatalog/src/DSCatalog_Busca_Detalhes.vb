@@ -146,7 +146,7 @@ Public Class DSCatalog_Busca_Detalhes
 
             FrmZm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
             FrmZm.ShowDialog()
-            FrmZm = Nothing
+            FrmZm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -161,7 +161,7 @@ Public Class DSCatalog_Busca_Detalhes
 
             FrmZm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
             FrmZm.ShowDialog()
-            FrmZm = Nothing
+            FrmZm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -176,7 +176,7 @@ Public Class DSCatalog_Busca_Detalhes
 
             FrmZm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
             FrmZm.ShowDialog()
-            FrmZm = Nothing
+            FrmZm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -191,7 +191,7 @@ Public Class DSCatalog_Busca_Detalhes
 
             FrmZm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
             FrmZm.ShowDialog()
-            FrmZm = Nothing
+            FrmZm.Dispose()
         Catch ex As Exception
 
         End Try

@@ -200,6 +200,8 @@ Public Class DSCatalog_Splash
             ' the background.
             BackgroundWorkerRegister.RunWorkerAsync()
         End If
+        regVersion.Close()
+        regSetup.Close()
 
         ' Close runs only after the modal catalog is closed.
         Me.Hide()

@@ -24,6 +24,8 @@ Public Class Rebuild
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\WELRITIX_DSCatalog", "WELRITIX_Version", "2.18.10.1", Microsoft.Win32.RegistryValueKind.String)
                 ' Under Mono the values reach the readers' own key path only once written out.
                 Registry.CurrentUser.OpenSubKey("Software\WELRITIX_DSCatalog").Flush()
+            Else
+                mKey.Close()
             End If
         Catch exc As Exception
             setLog(Log.Tipo.ERRO, "UserInterface", "Rebuild", 99001, "check_Install", "Check Fonts", exc.Message.Replace(";", ","))
