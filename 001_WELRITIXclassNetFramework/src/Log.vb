@@ -9,10 +9,6 @@ Public Class Log
         ERRO
         ERRO_FATAL
         INF
-        ERR
-        nErro
-        E
-        Exception
     End Enum
 
     ''' <summary>

@@ -471,7 +471,7 @@ Public Class DSCatalog
             End If
 
         Catch ex As Exception
-            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.Erro, "GALRALIX-Catalog", "DSCatalog_SobreApp", 6012, "btnCulturePTBR_Click", "Ex", ex.Message.Replace(";", ","))
+            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_SobreApp", 6012, "btnCulturePTBR_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
 
     End Sub
@@ -493,7 +493,7 @@ Public Class DSCatalog
             End If
 
         Catch ex As Exception
-            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.Erro, "GALRALIX-Catalog", "DSCatalog_SobreApp", 6013, "btnCultureENUS_Click", "Ex", ex.Message.Replace(";", ","))
+            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_SobreApp", 6013, "btnCultureENUS_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
 
     End Sub
@@ -515,7 +515,7 @@ Public Class DSCatalog
             End If
 
         Catch ex As Exception
-            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.Erro, "GALRALIX-Catalog", "DSCatalog_SobreApp", 6014, "btnCultureESES_Click", "Ex", ex.Message.Replace(";", ","))
+            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_SobreApp", 6014, "btnCultureESES_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
 
     End Sub

@@ -82,7 +82,7 @@ Public Class DSCatalog_Busca
                 End If
             End If
         Catch ex As Exception
-            Log.setLog(2, "GALRALIX-Catalog", "DSCatalog_Busca", 6004, "dgvFiltro_SelectionChanged", "Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO_FATAL, "GALRALIX-Catalog", "DSCatalog_Busca", 6004, "dgvFiltro_SelectionChanged", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -156,7 +156,7 @@ Public Class DSCatalog_Busca
             UserInterface.DSCatalog_Busca_Detalhes.btnMail_Click(DSCatalog.pnlMenuLateral, DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada, DSCatalog.pnlFiltro, DSCatalog.frmBuscaDetalhes)
             UserInterface.DSCatalog_Busca.setClickProduto(CodigoDS)
         Catch ex As Exception
-            Log.setLog(2, "GALRALIX-Catalog", "DSCatalog_Busca", 6005, "Detalhes", "Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO_FATAL, "GALRALIX-Catalog", "DSCatalog_Busca", 6005, "Detalhes", "Ex", ex.Message.Replace(";", ","))
         End Try
 
     End Sub

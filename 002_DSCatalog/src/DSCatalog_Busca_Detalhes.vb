@@ -60,7 +60,7 @@ Public Class DSCatalog_Busca_Detalhes
             dgvAplicacao.Columns("Observacao").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
 
         Catch ex As Exception
-            Log.setLog(Log.Tipo.Erro, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6000, "dataGridView1_BindingContextChanged", "Auto Filtro Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6000, "dataGridView1_BindingContextChanged", "Auto Filtro Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -105,7 +105,7 @@ Public Class DSCatalog_Busca_Detalhes
                 End If
             End If
         Catch ex As Exception
-            Log.setLog(Log.Tipo.Erro, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6001, "dataGridView1_KeyDown", "Auto Filtro Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6001, "dataGridView1_KeyDown", "Auto Filtro Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -123,7 +123,7 @@ Public Class DSCatalog_Busca_Detalhes
                 Me.filterStatusLabel.Text = filterStatus
             End If
         Catch ex As Exception
-            Log.setLog(Log.Tipo.Erro, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6002, "dataGridView1_DataBindingComplete", "Auto Filtro Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6002, "dataGridView1_DataBindingComplete", "Auto Filtro Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -132,7 +132,7 @@ Public Class DSCatalog_Busca_Detalhes
             ' Remove the Autofilters.
             DataGridViewAutoFilterColumnHeaderCell.RemoveFilter(Me.dgvAplicacao)
         Catch ex As Exception
-            Log.setLog(Log.Tipo.Erro, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6003, "showAllLabel_Click", "Auto Filtro Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6003, "showAllLabel_Click", "Auto Filtro Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 

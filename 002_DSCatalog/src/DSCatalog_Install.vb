@@ -124,7 +124,7 @@ Public Class DSCatalog_Install
             MyProcess.Close()
             setLog(Log.Tipo.INF, "DS-Catalog", "DSCatalog_Install", 6007, "BackgroundWorker1_DoWork", "Completed", Now)
         Catch ex As Exception
-            setLog(Log.Tipo.ERR, "DS-Catalog", "DSCatalog_Install", 6008, "BackgroundWorker1_DoWork", "Ex", ex.Message.Replace(";", ","))
+            setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_Install", 6008, "BackgroundWorker1_DoWork", "Ex", ex.Message.Replace(";", ","))
         End Try
 
     End Sub
@@ -215,7 +215,7 @@ Public Class DSCatalog_Install
                     REG("WELRITIX_SetupLocal") = "OK"
                 End If
             Catch ex As Exception
-                setLog(Log.Tipo.ERR, "DS-Catalog", "DSCatalog_Install", 6010, "DSCatalog_Install_FormClosing", "Ex", ex.Message.Replace(";", ","))
+                setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_Install", 6010, "DSCatalog_Install_FormClosing", "Ex", ex.Message.Replace(";", ","))
             End Try
 
             ' The form closes whether or not the cloud or local save succeeded; only an exception
@@ -223,7 +223,7 @@ Public Class DSCatalog_Install
             Me.Close()
 
         Catch ex As Exception
-            setLog(Log.Tipo.ERR, "DS-Catalog", "DSCatalog_Install", 6009, "btnProximo_Click", "Ex", ex.Message.Replace(";", ","))
+            setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_Install", 6009, "btnProximo_Click", "Ex", ex.Message.Replace(";", ","))
             ' The form stays open, so Next can be tried again.
             btnProximo.Enabled = True
         Finally
@@ -260,7 +260,7 @@ Public Class DSCatalog_Install
                 Application.Restart()
             End If
         Catch ex As Exception
-            setLog(Log.Tipo.ERR, "DS-Catalog", "DSCatalog_SobreApp", 6012, "btnCulturePTBR_Click", "Ex", ex.Message.Replace(";", ","))
+            setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_SobreApp", 6012, "btnCulturePTBR_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -277,7 +277,7 @@ Public Class DSCatalog_Install
                 Application.Restart()
             End If
         Catch ex As Exception
-            setLog(Log.Tipo.ERR, "DS-Catalog", "DSCatalog_SobreApp", 6013, "btnCultureENUS_Click", "Ex", ex.Message.Replace(";", ","))
+            setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_SobreApp", 6013, "btnCultureENUS_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -294,7 +294,7 @@ Public Class DSCatalog_Install
                 Application.Restart()
             End If
         Catch ex As Exception
-            setLog(Log.Tipo.ERR, "DS-Catalog", "DSCatalog_SobreApp", 6014, "btnCultureESES_Click", "Ex", ex.Message.Replace(";", ","))
+            setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_SobreApp", 6014, "btnCultureESES_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 

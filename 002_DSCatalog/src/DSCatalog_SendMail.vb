@@ -69,7 +69,7 @@ Public Class DSCatalog_SendMail
             End Try
 
         Catch ex As Exception
-            Log.setLog(Log.Tipo.nErro, "DS-Catalog", "DSCatalog_SendMail", 6011, "DSCatalog_SendMail_Load", "Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_SendMail", 6011, "DSCatalog_SendMail_Load", "Ex", ex.Message.Replace(";", ","))
         End Try
 
     End Sub
@@ -119,7 +119,7 @@ Public Class DSCatalog_SendMail
         Try
             e.Result = Mail.sendMail(smtp, port, pwd, user, Setor, recp1, recp2, Textos(2), msgBody)
         Catch ex As Exception
-            Log.setLog(Log.Tipo.nErro, "DS-Catalog", "DSCatalog_SendMail", 6018, "BackgroundWorker1_DoWork", "Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_SendMail", 6018, "BackgroundWorker1_DoWork", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 

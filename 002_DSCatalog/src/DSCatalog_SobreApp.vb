@@ -136,7 +136,7 @@ Public Class DSCatalog_SobreApp
             End If
 
         Catch ex As Exception
-            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.E, "DS-Catalog", "DSCatalog_SobreApp", 6012, "btnCulturePTBR_Click", "Ex", ex.Message.Replace(";", ","))
+            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_SobreApp", 6012, "btnCulturePTBR_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -156,7 +156,7 @@ Public Class DSCatalog_SobreApp
             End If
 
         Catch ex As Exception
-            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.E, "DS-Catalog", "DSCatalog_SobreApp", 6013, "btnCultureENUS_Click", "Ex", ex.Message.Replace(";", ","))
+            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_SobreApp", 6013, "btnCultureENUS_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -176,7 +176,7 @@ Public Class DSCatalog_SobreApp
             End If
 
         Catch ex As Exception
-            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.E, "DS-Catalog", "DSCatalog_SobreApp", 6014, "btnCultureESES_Click", "Ex", ex.Message.Replace(";", ","))
+            WELRITIX.classUI.Log.setLog(WELRITIX.classUI.Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_SobreApp", 6014, "btnCultureESES_Click", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 

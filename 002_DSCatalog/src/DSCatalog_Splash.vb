@@ -15,7 +15,7 @@ Public Class DSCatalog_Splash
         Try
             UserInterface.DSCatalog_Splash.UpdateDB(My.Application.Info.Version.ToString.Replace(".", ""))
         Catch ex As Exception
-            Log.setLog(Log.Tipo.Exception, "DS-Catalog", "DSCatalog_Splash", 6017, "UpdateDB", "Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_Splash", 6017, "UpdateDB", "Ex", ex.Message.Replace(";", ","))
         End Try
 
         Dim regVersion As Microsoft.Win32.RegistryKey = Registry.CurrentUser _
@@ -40,7 +40,7 @@ Public Class DSCatalog_Splash
             Application.DoEvents()
             DSCatalog.Idioma = Language.Cultura
         Catch ex As Exception
-            Log.setLog(Log.Tipo.Exception, "DS-Catalog", "DSCatalog_Splash", 6015, "Registry.CurrentUser.OpenSubKey", "Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_Splash", 6015, "Registry.CurrentUser.OpenSubKey", "Ex", ex.Message.Replace(";", ","))
         End Try
 
 
@@ -293,7 +293,7 @@ Public Class DSCatalog_Splash
             DSCatalog.btnLimparFiltroAvancado_Click(Nothing, Nothing)
 
         Catch ex As Exception
-            Log.setLog(Log.Tipo.Exception, "DS-Catalog", "DSCatalog_Splash", 6016, "Load_cbxLinha", "Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "DS-Catalog", "DSCatalog_Splash", 6016, "Load_cbxLinha", "Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
