@@ -71,9 +71,9 @@ Public Class UserInterfaceTests
         UserInterface.DSCatalog.get_img(Fotos(0), Fotos(1), Fotos(2), Fotos(3), "DS-2030")
         Assert.Equal({New Size(160, 120), New Size(160, 120), TamanhoErro, TamanhoErro}, Fotos.Select(Function(f) f.Image.Size))
 
-        UserInterface.DSCatalog.get_imgZomm(Fotos(0), "DS-1020")
+        UserInterface.DSCatalog.get_imgZoom(Fotos(0), "DS-1020")
         Assert.Equal(TamanhoErro, Fotos(0).Image.Size)
-        UserInterface.DSCatalog.get_imgZomm(Fotos(0), "DS-1010")
+        UserInterface.DSCatalog.get_imgZoom(Fotos(0), "DS-1010")
         Assert.Equal(New Size(160, 120), Fotos(0).Image.Size)
     End Sub
 

@@ -84,7 +84,7 @@ Public Class DSCatalog
 
     Private Sub btnBuscaAvancada_Click(sender As Object, e As EventArgs) Handles btnBuscaAvancada.Click
 
-        WELRITIX.classUI.UserInterface.DSCatalog.btnBuscaAcancada_Click(pnlFiltroAvancado, btnBuscaAvancada)
+        WELRITIX.classUI.UserInterface.DSCatalog.btnBuscaAvancada_Click(pnlFiltroAvancado, btnBuscaAvancada)
 
     End Sub
 
@@ -525,7 +525,7 @@ Public Class DSCatalog
     ''' </summary>
     Private Sub pnlFiltro_Click(sender As Object, e As EventArgs) Handles pnlFiltro.Click
 
-        WELRITIX.classUI.UserInterface.DSCatalog.RecolheFiltrAvancado(pnlFiltroAvancado, btnBuscaAvancada)
+        WELRITIX.classUI.UserInterface.DSCatalog.RecolheFiltroAvancado(pnlFiltroAvancado, btnBuscaAvancada)
 
         WELRITIX.classUI.UserInterface.DSCatalog.btnRecolheMenuLateral_Click(pnlMenuLateral)
 
@@ -597,7 +597,7 @@ Public Class DSCatalog
 
     End Sub
 
-    Private Sub cbxcbxAnoFinal_KeyUp(sender As Object, e As KeyEventArgs) Handles cbxAnoFinal.KeyUp
+    Private Sub cbxAnoFinal_KeyUp(sender As Object, e As KeyEventArgs) Handles cbxAnoFinal.KeyUp
 
         AutoCompleteCombo_KeyUp(cbxAnoFinal, e)
 

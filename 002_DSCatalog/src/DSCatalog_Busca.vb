@@ -50,11 +50,11 @@ Public Class DSCatalog_Busca
     End Sub
 
     Private Sub dgvFiltro_Click(sender As Object, e As EventArgs) Handles dgvFiltro.Click
-        UserInterface.DSCatalog.RecolheFiltrAvancado(DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada)
+        UserInterface.DSCatalog.RecolheFiltroAvancado(DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada)
         UserInterface.DSCatalog.btnRecolheMenuLateral_Click(DSCatalog.pnlMenuLateral)
     End Sub
     Private Sub dgvAplicacao_Click(sender As Object, e As EventArgs) Handles dgvAplicacao.Click
-        UserInterface.DSCatalog.RecolheFiltrAvancado(DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada)
+        UserInterface.DSCatalog.RecolheFiltroAvancado(DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada)
         UserInterface.DSCatalog.btnRecolheMenuLateral_Click(DSCatalog.pnlMenuLateral)
     End Sub
 
@@ -68,7 +68,7 @@ Public Class DSCatalog_Busca
                     ' Lets the form repaint between the application, photo and similar-codes
                     ' loads.
                     Application.DoEvents()
-                    UserInterface.DSCatalog.get_imgZomm(picZoom, dgvFiltro.Rows(dgvFiltro.SelectedRows.Item(0).Index).Cells("CodigoDS").Value)
+                    UserInterface.DSCatalog.get_imgZoom(picZoom, dgvFiltro.Rows(dgvFiltro.SelectedRows.Item(0).Index).Cells("CodigoDS").Value)
                     Application.DoEvents()
                     UserInterface.DSCatalog.Detalhes(dgvCodigosSimilares, dgvFiltro.Rows(dgvFiltro.SelectedRows.Item(0).Index).Cells("CodigoDS").Value)
                     Application.DoEvents()
@@ -164,9 +164,9 @@ Public Class DSCatalog_Busca
     Private Sub picZoom_Click(sender As Object, e As EventArgs) Handles picZoom.Click
         Try
             Dim frm As New frmZoom
-            frm.picZomm.Image = picZoom.Image
+            frm.picZoom.Image = picZoom.Image
             frm.Text = lblDescricao.Text
-            frm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
+            frm.picZoom.SizeMode = PictureBoxSizeMode.Zoom
             ' Blocks until the zoom window closes. The window shows the same Image instance as
             ' picZoom.
             frm.ShowDialog()

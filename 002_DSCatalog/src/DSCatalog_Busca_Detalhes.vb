@@ -33,7 +33,7 @@ Public Class DSCatalog_Busca_Detalhes
     ''' This can run more than once. Each run with a DataSource wraps the header cells again.
     ''' </summary>
     ' Mono raises BindingContextChanged before it binds, so the wrap also follows each binding.
-    Private Sub dataGridView1_BindingContextChanged(sender As Object, e As EventArgs) Handles dgvAplicacao.BindingContextChanged, dgvAplicacao.DataBindingComplete
+    Private Sub dgvAplicacao_BindingContextChanged(sender As Object, e As EventArgs) Handles dgvAplicacao.BindingContextChanged, dgvAplicacao.DataBindingComplete
         Try
             ' Verify that a DataSource is set before using autofilter.
             If Me.dgvAplicacao.DataSource Is Nothing Then
@@ -60,7 +60,7 @@ Public Class DSCatalog_Busca_Detalhes
             dgvAplicacao.Columns("Observacao").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
 
         Catch ex As Exception
-            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6000, "dataGridView1_BindingContextChanged", "Auto Filtro Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6000, "dgvAplicacao_BindingContextChanged", "Auto Filtro Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -89,7 +89,7 @@ Public Class DSCatalog_Busca_Detalhes
         End Try
     End Sub
 
-    Private Sub dataGridView1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgvAplicacao.KeyDown
+    Private Sub dgvAplicacao_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgvAplicacao.KeyDown
         Try
             ' Display the drop list if the user types Alt+Down or Alt+Up.
             If e.Alt Then
@@ -105,11 +105,11 @@ Public Class DSCatalog_Busca_Detalhes
                 End If
             End If
         Catch ex As Exception
-            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6001, "dataGridView1_KeyDown", "Auto Filtro Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6001, "dgvAplicacao_KeyDown", "Auto Filtro Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
-    Private Sub dataGridView1_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgvAplicacao.DataBindingComplete
+    Private Sub dgvAplicacao_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgvAplicacao.DataBindingComplete
         Try
             'Update status text.
             Dim filterStatus As String = DataGridViewAutoFilterColumnHeaderCell.GetFilterStatus(dgvAplicacao)
@@ -123,7 +123,7 @@ Public Class DSCatalog_Busca_Detalhes
                 Me.filterStatusLabel.Text = filterStatus
             End If
         Catch ex As Exception
-            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6002, "dataGridView1_DataBindingComplete", "Auto Filtro Ex", ex.Message.Replace(";", ","))
+            Log.setLog(Log.Tipo.ERRO, "GALRALIX-Catalog", "DSCatalog_Busca_Detalhes", 6002, "dgvAplicacao_DataBindingComplete", "Auto Filtro Ex", ex.Message.Replace(";", ","))
         End Try
     End Sub
 
@@ -141,10 +141,10 @@ Public Class DSCatalog_Busca_Detalhes
 
             ' A new zoom dialog is made on every click. ShowDialog blocks until it is closed.
             Dim FrmZm As New frmZoom
-            FrmZm.picZomm.Image = Me.picZoom.Image
+            FrmZm.picZoom.Image = Me.picZoom.Image
             FrmZm.Text = Me.lblDescricao.Text
 
-            FrmZm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
+            FrmZm.picZoom.SizeMode = PictureBoxSizeMode.Zoom
             FrmZm.ShowDialog()
             FrmZm.Dispose()
         Catch ex As Exception
@@ -156,10 +156,10 @@ Public Class DSCatalog_Busca_Detalhes
         Try
 
             Dim FrmZm As New frmZoom
-            FrmZm.picZomm.Image = Me.pic1.Image
+            FrmZm.picZoom.Image = Me.pic1.Image
             FrmZm.Text = Me.lblDescricao.Text
 
-            FrmZm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
+            FrmZm.picZoom.SizeMode = PictureBoxSizeMode.Zoom
             FrmZm.ShowDialog()
             FrmZm.Dispose()
         Catch ex As Exception
@@ -171,10 +171,10 @@ Public Class DSCatalog_Busca_Detalhes
         Try
 
             Dim FrmZm As New frmZoom
-            FrmZm.picZomm.Image = Me.pic2.Image
+            FrmZm.picZoom.Image = Me.pic2.Image
             FrmZm.Text = Me.lblDescricao.Text
 
-            FrmZm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
+            FrmZm.picZoom.SizeMode = PictureBoxSizeMode.Zoom
             FrmZm.ShowDialog()
             FrmZm.Dispose()
         Catch ex As Exception
@@ -186,10 +186,10 @@ Public Class DSCatalog_Busca_Detalhes
         Try
 
             Dim FrmZm As New frmZoom
-            FrmZm.picZomm.Image = Me.pic3.Image
+            FrmZm.picZoom.Image = Me.pic3.Image
             FrmZm.Text = Me.lblDescricao.Text
 
-            FrmZm.picZomm.SizeMode = PictureBoxSizeMode.Zoom
+            FrmZm.picZoom.SizeMode = PictureBoxSizeMode.Zoom
             FrmZm.ShowDialog()
             FrmZm.Dispose()
         Catch ex As Exception
@@ -199,12 +199,12 @@ Public Class DSCatalog_Busca_Detalhes
 
     Private Sub dgvCodigosSimilares_Click(sender As Object, e As EventArgs) Handles dgvCodigosSimilares.Click
         ' Clicking either grid collapses the advanced filter and the side menu.
-        UserInterface.DSCatalog.RecolheFiltrAvancado(DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada)
+        UserInterface.DSCatalog.RecolheFiltroAvancado(DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada)
         UserInterface.DSCatalog.btnRecolheMenuLateral_Click(DSCatalog.pnlMenuLateral)
     End Sub
 
     Private Sub dgvAplicacao_Click(sender As Object, e As EventArgs) Handles dgvAplicacao.Click
-        UserInterface.DSCatalog.RecolheFiltrAvancado(DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada)
+        UserInterface.DSCatalog.RecolheFiltroAvancado(DSCatalog.pnlFiltroAvancado, DSCatalog.btnBuscaAvancada)
         UserInterface.DSCatalog.btnRecolheMenuLateral_Click(DSCatalog.pnlMenuLateral)
     End Sub
 End Class

@@ -43,7 +43,7 @@ Public Class DSCatalog_Install
     ''' <param name="sender">cada formularios</param>
     ''' <param name="e">valor de la tecla</param>
     ''' <remarks></remarks>
-    Private Sub _KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub DSCatalog_Install_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Try
             ' KeyPreview is on, so Enter pressed in any child control moves focus as Tab would.
             If (e.KeyChar = Convert.ToChar(Keys.Return)) Then

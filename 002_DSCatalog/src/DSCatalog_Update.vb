@@ -8,14 +8,14 @@ Public Class DSCatalog_Update
     Public Sub New()
         Try
             'Obter idioma das definições guardado no registo do windows
-            Dim cultura As Microsoft.Win32.RegistryKey
-            cultura = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\WELRITIX_DSCatalog\")
+            Dim reg As Microsoft.Win32.RegistryKey
+            reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\WELRITIX_DSCatalog\")
             ' The culture is set before InitializeComponent so that ApplyResources loads the
             ' strings for the saved language. If the key or value is missing, the error is
             ' swallowed and the default culture stays.
-            Thread.CurrentThread.CurrentCulture = New CultureInfo(cultura.GetValue("WELRITIX_CultureUI").ToString(), True)
-            Thread.CurrentThread.CurrentUICulture = New CultureInfo(cultura.GetValue("WELRITIX_CultureUI").ToString(), True)
-            cultura = Nothing
+            Thread.CurrentThread.CurrentCulture = New CultureInfo(reg.GetValue("WELRITIX_CultureUI").ToString(), True)
+            Thread.CurrentThread.CurrentUICulture = New CultureInfo(reg.GetValue("WELRITIX_CultureUI").ToString(), True)
+            reg = Nothing
         Catch ex As Exception
             Exit Try
         End Try
@@ -44,7 +44,7 @@ Public Class DSCatalog_Update
     End Sub
 
     'Runs on the background worker's thread
-    Public Sub BackgroundWorkerLoad_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerUpdate.DoWork
+    Public Sub BackgroundWorkerUpdate_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerUpdate.DoWork
         'Update the catalog
         Try
             ' Each step has its own Try, so a failure in one step does not stop the steps after
@@ -67,7 +67,7 @@ Public Class DSCatalog_Update
 
     End Sub
 
-    Private Sub BackgroundWorkerLoad_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerUpdate.RunWorkerCompleted
+    Private Sub BackgroundWorkerUpdate_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerUpdate.RunWorkerCompleted
         Try
             'Avisar que o trabalho acabou
             DSCatalog.picUpdate.Visible = False
@@ -106,7 +106,7 @@ Public Class DSCatalog_Update
     End Sub
 #End Region
 
-    Private Sub DSCaralog_Atualizar_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub DSCatalog_Update_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             'Data da ultima verificação de update
             lblUltimaVerificacao.Text = Language.lblUltimaVerificacao() & " " & UserInterface.DSCatalog_SobreApp.getLastCheck()

@@ -23,8 +23,8 @@ Partial Class frmZoom
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.btnZoom = New System.Windows.Forms.Button()
-        Me.picZomm = New System.Windows.Forms.PictureBox()
-        CType(Me.picZomm, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.picZoom = New System.Windows.Forms.PictureBox()
+        CType(Me.picZoom, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'btnZoom
@@ -44,14 +44,14 @@ Partial Class frmZoom
         Me.btnZoom.TabIndex = 1
         Me.btnZoom.UseVisualStyleBackColor = False
         '
-        'picZomm
+        'picZoom
         '
-        Me.picZomm.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.picZomm.Location = New System.Drawing.Point(0, 0)
-        Me.picZomm.Name = "picZomm"
-        Me.picZomm.Size = New System.Drawing.Size(614, 491)
-        Me.picZomm.TabIndex = 0
-        Me.picZomm.TabStop = False
+        Me.picZoom.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.picZoom.Location = New System.Drawing.Point(0, 0)
+        Me.picZoom.Name = "picZoom"
+        Me.picZoom.Size = New System.Drawing.Size(614, 491)
+        Me.picZoom.TabIndex = 0
+        Me.picZoom.TabStop = False
         '
         'frmZoom
         '
@@ -60,16 +60,16 @@ Partial Class frmZoom
         Me.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.ClientSize = New System.Drawing.Size(614, 491)
         Me.Controls.Add(Me.btnZoom)
-        Me.Controls.Add(Me.picZomm)
+        Me.Controls.Add(Me.picZoom)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.KeyPreview = True
         Me.Name = "frmZoom"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Zoom"
-        CType(Me.picZomm, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picZoom, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents picZomm As System.Windows.Forms.PictureBox
+    Friend WithEvents picZoom As System.Windows.Forms.PictureBox
     Friend WithEvents btnZoom As System.Windows.Forms.Button
 End Class

@@ -15,7 +15,7 @@ Public Class frmZoom
     ''' <summary>
     ''' Double-click only maximises; the button restores.
     ''' </summary>
-    Private Sub picZomm_Click(sender As Object, e As System.EventArgs) Handles picZomm.DoubleClick
+    Private Sub picZoom_DoubleClick(sender As Object, e As System.EventArgs) Handles picZoom.DoubleClick
         Me.WindowState = FormWindowState.Maximized
     End Sub
 

@@ -393,7 +393,7 @@ Public Class UserInterface
             End Try
 
         End Sub
-        Shared Sub get_imgZomm(ByRef pic1 As PictureBox, ByVal CodigoDS As String)
+        Shared Sub get_imgZoom(ByRef pic1 As PictureBox, ByVal CodigoDS As String)
             Try
 
                 Dim Blob() As Byte
@@ -424,7 +424,7 @@ Public Class UserInterface
             classIntegration.Integracao.FormClose()
         End Sub
 
-        Shared Sub btnBuscaAcancada_Click(ByRef pnlFiltroAvancado As Panel, ByRef btnBuscaAvancada As Button)
+        Shared Sub btnBuscaAvancada_Click(ByRef pnlFiltroAvancado As Panel, ByRef btnBuscaAvancada As Button)
             Try
                 ' The panel collapses only when it is exactly 140 high; any other height expands
                 ' it. Steps of 20 divide 140, so the panel stops at exactly 0 or 140.
@@ -454,7 +454,7 @@ Public Class UserInterface
 
                 btnBuscaAvancada.Image = My.Resources.SetaBaixoDupla_23x23_Reverso
             Catch ex As Exception
-                Log.setLog(Log.Tipo.ERRO, "UserInterface", "DSCatalog-Button", 1022, "btnBuscaAcancada_Click", "btnBuscaAcancada_Click", ex.Message.Replace(";", ","))
+                Log.setLog(Log.Tipo.ERRO, "UserInterface", "DSCatalog-Button", 1022, "btnBuscaAvancada_Click", "btnBuscaAvancada_Click", ex.Message.Replace(";", ","))
             End Try
         End Sub
         Shared Sub btnMenu_Click(ByRef pnlMenuLateral As Panel)
@@ -497,7 +497,7 @@ Public Class UserInterface
         ''' Always collapses, whatever the current height, and resets the arrow image. Errors are
         ''' swallowed without logging.
         ''' </summary>
-        Shared Sub RecolheFiltrAvancado(ByRef pnlFiltroAvancado As Panel, ByRef btnBuscaAvancada As Button)
+        Shared Sub RecolheFiltroAvancado(ByRef pnlFiltroAvancado As Panel, ByRef btnBuscaAvancada As Button)
             Try
                 While pnlFiltroAvancado.Height > 0
                     pnlFiltroAvancado.Height -= 20
