@@ -212,8 +212,7 @@ Public Class DSCatalog
 
     Private Sub txtBusca_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBusca.KeyDown
 
-        ' 13 is the Enter key.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
 
             WELRITIX.classUI.UserInterface.QueryOutput_Filter = ""
             lblFiltroAvancado.Text = ""
@@ -287,7 +286,7 @@ Public Class DSCatalog
     Private Sub txtBusca_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBusca.KeyPress
 
         ' A return of 0 means the key is rejected.
-        If CShort(preLoadTexto(CShort(Asc(e.KeyChar)))) = 0 Then
+        If preLoadTexto(Asc(e.KeyChar)) = 0 Then
             e.Handled = True
         End If
 

@@ -6,7 +6,6 @@ Imports WELRITIX.classUI
 Public Class DSCatalog_Busca
     Dim Cultura As String = ""
 
-    Dim teste As Int32 = 0
     ''' <summary>
     ''' Stays False until Load, so SelectionChanged events raised while the grid is being filled are
     ''' ignored. Load then runs the handler once.
@@ -88,9 +87,7 @@ Public Class DSCatalog_Busca
 
     Private Sub dgvFiltro_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFiltro.CellContentClick
         Try
-            ' Index 3 is btnDetalhesGrid in the designer column order: CodigoDS, Linha,
-            ' Lancamento, btnDetalhesGrid. Reordering the columns breaks this check.
-            If e.ColumnIndex = 3 Then
+            If e.ColumnIndex = dgvFiltro.Columns("btnDetalhesGrid").Index Then
                 Detalhes(dgvFiltro.Rows(e.RowIndex).Cells("CodigoDS").Value)
             End If
         Catch ex As Exception

@@ -201,7 +201,7 @@ Public Class DSCatalog_Install
                 REG("WELRITIX_IdClient") = CStr(IdCompany)
                 REG("WELRITIX_Setup") = "OK"
                 Try
-                    UserInterface.DSCatalog_Update.setAppVersionInstall(IdCompany, CStr(My.Application.Info.Version.ToString.Replace(".", "")))
+                    UserInterface.DSCatalog_Update.setAppVersionInstall(IdCompany, My.Application.Info.Version.ToString.Replace(".", ""))
                 Catch ex As Exception
                 End Try
             Else
