@@ -93,7 +93,7 @@ Friend Module Dados
     ''' The suffix of the text columns for a language: "pt_BR" for any value but "en_US" and
     ''' "es_ES".
     ''' </summary>
-    Friend Function L(Idioma As String) As String
+    Friend Function Sufixo(Idioma As String) As String
         Select Case Idioma
             Case "en_US", "es_ES"
                 Return Idioma
@@ -107,7 +107,7 @@ Friend Module Dados
     ''' rows whose column Coluna holds Chave when Coluna is given.
     ''' </summary>
     Friend Function Lista(Banco As String, Nome As String, Rotulo As String, Idioma As String, Optional Coluna As String = Nothing, Optional Chave As Object = Nothing) As DataTable
-        Return Tabela(Banco, "SELECT Id, Nome_" & L(Idioma) & " AS " & Rotulo & " FROM " & Nome & If(Coluna Is Nothing, "", " WHERE " & Coluna & " = @p0") & " ORDER BY 2", Chave)
+        Return Tabela(Banco, "SELECT Id, Nome_" & Sufixo(Idioma) & " AS " & Rotulo & " FROM " & Nome & If(Coluna Is Nothing, "", " WHERE " & Coluna & " = @p0") & " ORDER BY 2", Chave)
     End Function
 
 End Module

@@ -13,7 +13,7 @@ Public Class Integracao
     Public Shared Function getImageLoad(Idioma As String) As DataSet
         Dim ds As New DataSet
         For Each Tipo As String In {"BLOB_MKT", "BLOB_RODAPE", "BLOB_LOGO", "BLOB_FAIXA_HISTORIA", "BLOB_HISTORIA"}
-            Dim dt As DataTable = Tabela(Local, "SELECT Imagem FROM Imagem WHERE Tipo = @p0 AND (Idioma IS NULL OR Idioma = @p1) ORDER BY Id", Tipo, L(Idioma))
+            Dim dt As DataTable = Tabela(Local, "SELECT Imagem FROM Imagem WHERE Tipo = @p0 AND (Idioma IS NULL OR Idioma = @p1) ORDER BY Id", Tipo, Sufixo(Idioma))
             dt.TableName = Tipo
             ds.Tables.Add(dt)
         Next
@@ -94,7 +94,7 @@ Public Class Integracao
     End Function
 
     Public Shared Function getCaracteristica(IdAplicacao As String, Idioma As String) As DataTable
-        Return Tabela(Local, "SELECT Nome_" & L(Idioma) & " AS Caracteristica, Valor FROM Caracteristica WHERE CodigoDS = @p0 ORDER BY Id", IdAplicacao)
+        Return Tabela(Local, "SELECT Nome_" & Sufixo(Idioma) & " AS Caracteristica, Valor FROM Caracteristica WHERE CodigoDS = @p0 ORDER BY Id", IdAplicacao)
     End Function
 
     Public Shared Function getRamo(Idioma As String) As DataTable
@@ -136,7 +136,7 @@ Public Class Integracao
     End Function
 
     Public Shared Function getDepartamento(Idioma As String) As DataTable
-        Return Tabela(Local, "SELECT Nome_" & L(Idioma) & " AS Departamentos, Email FROM Departamento ORDER BY 1")
+        Return Tabela(Local, "SELECT Nome_" & Sufixo(Idioma) & " AS Departamentos, Email FROM Departamento ORDER BY 1")
     End Function
 
     ''' <summary>
@@ -177,7 +177,7 @@ Public Class Integracao
     Private Shared Function Produtos(Idioma As String, Condicao As String, ParamArray Valores() As Object) As DataTable
         Dim Todos As New List(Of Object) From {Texto(Idioma, "Detalhes", "Details", "Detalles")}
         Todos.AddRange(Valores)
-        Return Tabela(Local, "SELECT p.CodigoDS, l.Nome_" & L(Idioma) & " AS Linha, p.Lancamento, p.DataLancamento, @p0 AS btnDetalhesGrid FROM Produto p LEFT JOIN Linha l ON l.Id = p.IdLinha WHERE NOT p.Deletado AND " & Condicao & " ORDER BY p.CodigoDS", Todos.ToArray)
+        Return Tabela(Local, "SELECT p.CodigoDS, l.Nome_" & Sufixo(Idioma) & " AS Linha, p.Lancamento, p.DataLancamento, @p0 AS btnDetalhesGrid FROM Produto p LEFT JOIN Linha l ON l.Id = p.IdLinha WHERE NOT p.Deletado AND " & Condicao & " ORDER BY p.CodigoDS", Todos.ToArray)
     End Function
 
     ''' <summary>
@@ -185,13 +185,13 @@ Public Class Integracao
     ''' under the column names of Language.GridColumn_* for that language.
     ''' </summary>
     Private Shared Function Aplicacoes(CodigoDS As String, Idioma As String, Filtro As String) As DataTable
-        Dim x As String = L(Idioma)
-        Dim n() As String = Texto(Idioma, "Montadora|Modelo|Motor|Combustivel|Ano|Observacao", "Maker|Model|Engine|Fuel|Year|Notes", "Fabricante|Modelo|Motor|Combustible|Año|Observación").Split("|"c)
-        Dim f() As Long = Array.ConvertAll(Filtro.Split("|"c), Function(v) CLng(v))
-        Return Tabela(Local, "SELECT a.Id, mo.Nome_" & x & " AS """ & n(0) & """, md.Nome_" & x & " AS """ & n(1) & """, mt.Nome_" & x & " AS """ & n(2) & """, a.Combustivel_" & x & " AS """ & n(3) & """, " &
-                      "CASE WHEN a.AnoInicial = a.AnoFinal THEN CAST(a.AnoInicial AS TEXT) ELSE a.AnoInicial || '-' || a.AnoFinal END AS """ & n(4) & """, a.Observacao_" & x & " AS """ & n(5) & """ " &
+        Dim Lingua As String = Sufixo(Idioma)
+        Dim Nomes() As String = Texto(Idioma, "Montadora|Modelo|Motor|Combustivel|Ano|Observacao", "Maker|Model|Engine|Fuel|Year|Notes", "Fabricante|Modelo|Motor|Combustible|Año|Observación").Split("|"c)
+        Dim Valores() As Long = Array.ConvertAll(Filtro.Split("|"c), Function(v) CLng(v))
+        Return Tabela(Local, "SELECT a.Id, mo.Nome_" & Lingua & " AS """ & Nomes(0) & """, md.Nome_" & Lingua & " AS """ & Nomes(1) & """, mt.Nome_" & Lingua & " AS """ & Nomes(2) & """, a.Combustivel_" & Lingua & " AS """ & Nomes(3) & """, " &
+                      "CASE WHEN a.AnoInicial = a.AnoFinal THEN CAST(a.AnoInicial AS TEXT) ELSE a.AnoInicial || '-' || a.AnoFinal END AS """ & Nomes(4) & """, a.Observacao_" & Lingua & " AS """ & Nomes(5) & """ " &
                       "FROM Aplicacao a JOIN Montadora mo ON mo.Id = a.IdMontadora JOIN Modelo md ON md.Id = a.IdModelo JOIN Motor mt ON mt.Id = a.IdMotor " &
-                      "WHERE a.CodigoDS = @p0 AND " & FiltroAplicacao & " ORDER BY 2, 3, a.AnoInicial", CodigoDS, f(0), f(1), f(2), f(3), f(4))
+                      "WHERE a.CodigoDS = @p0 AND " & FiltroAplicacao & " ORDER BY 2, 3, a.AnoInicial", CodigoDS, Valores(0), Valores(1), Valores(2), Valores(3), Valores(4))
     End Function
 
     ''' <summary>
@@ -205,7 +205,7 @@ Public Class Integracao
     End Function
 
     Private Shared Function Texto(Idioma As String, pt As String, en As String, es As String) As String
-        Select Case L(Idioma)
+        Select Case Sufixo(Idioma)
             Case "en_US"
                 Return en
             Case "es_ES"

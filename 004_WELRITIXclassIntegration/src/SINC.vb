@@ -96,7 +96,7 @@ Namespace SINC
         ''' </summary>
         Public Function getUpgrade(VersaoAtual As String, ByRef IdAppUpdate As Long, ByRef LinkUPG As String, ByRef MSG As String, Idioma As String, ByRef UpdateMODE As Integer, ByRef Versao As String,
                                    ByRef hashMD5APP As String, ByRef NAM As String, ByRef PWD As Boolean, ByRef SRV As String, ByRef PAST As String) As Boolean
-            Dim dt As DataTable = Tabela(Nuvem, "SELECT Id, Link, MSG_" & L(Idioma) & " AS MSG, UpdateMode, Versao, HashMD5, NAM, PWD, SRV, PAST FROM AppVersao WHERE VersaoNum > @p0 ORDER BY VersaoNum DESC LIMIT 1", CLng(VersaoAtual))
+            Dim dt As DataTable = Tabela(Nuvem, "SELECT Id, Link, MSG_" & Sufixo(Idioma) & " AS MSG, UpdateMode, Versao, HashMD5, NAM, PWD, SRV, PAST FROM AppVersao WHERE VersaoNum > @p0 ORDER BY VersaoNum DESC LIMIT 1", CLng(VersaoAtual))
             If dt.Rows.Count = 0 Then Return False
             With dt.Rows(0)
                 IdAppUpdate = .Item("Id")
