@@ -349,7 +349,9 @@ Public Class DSCatalog
         cbxMotor_New.SelectedIndex = -1
         cbxMotor_New.Text = WELRITIX.classUI.Language.cbxText_cbxMotor
 
-        Application.DoEvents()
+        ' Under Mono a click on the engine box raises LostFocus here, inside its mouse-down: DoEvents
+        ' would take the click's mouse-up before the list opens, and the pick in the list is lost.
+        If Type.GetType("Mono.Runtime") Is Nothing Then Application.DoEvents()
 
         ' The year lists are loaded from maker and model, right after the engines and not from the
         ' engine choice.
